@@ -1,0 +1,14 @@
+namespace brateRo.Common.Interfaces.Constants
+{
+    /// <summary>
+    /// Numeric values are persisted with settings, so keep them stable.
+    /// </summary>
+    public enum SettingsAccessLevel
+    {
+        Application = 0,
+
+        QAComplete = 1,
+
+        JIRA = 2,
+    }
+}

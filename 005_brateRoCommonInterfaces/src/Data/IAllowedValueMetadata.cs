@@ -1,0 +1,9 @@
+namespace brateRo.Common.Interfaces.Data
+{
+    public interface IAllowedValueMetadata
+    {
+        string Id { get; set; }
+        string Name { get; set; }
+        string Value { get; set; }
+    }
+}

@@ -1,0 +1,9 @@
+using System.Collections.Generic;
+
+namespace brateRo.Common.Interfaces.Data
+{
+    public interface IProjectMetadata : IProject
+    {
+        List<IIssueTypeMetadata> IssueTypesList { get; }
+    }
+}

@@ -1,0 +1,20 @@
+using System;
+
+namespace brateRo.Common.Interfaces.Data
+{
+    public interface ISyncLogsForRead
+    {
+        int SyncLogId { get; set; }
+        int? SyncApplicationId { get; set; }
+        string InternalPKValue { get; set; }
+        string ExternalPKValue { get; set; }
+        string Status { get; set; }
+        string Message { get; set; }
+        string SyncAction { get; set; }
+        string SyncDirection { get; set; }
+        /// <summary>
+        /// Read-side form of ISyncLogs; adds the creation time that storage assigns.
+        /// </summary>
+        DateTime DateCreated { get; set; }
+    }
+}

@@ -1,0 +1,7 @@
+namespace brateRo.Common.Interfaces
+{
+    public interface ISyncProcess
+    {
+        void ProcessSync();
+    }
+}
