@@ -17,6 +17,6 @@ namespace brateRo.Common.Interfaces
         /// </summary>
         /// <param name="count">Amount of new actions</param>
         /// <returns>Showing, if counter was incresad successfully.</returns>
-        bool IncCounter(uint count);
+        bool IncCounter(uint count = 1);
     }
 }

@@ -7,7 +7,6 @@ using brateRo.Common.Interfaces;
 using brateRo.Common.Interfaces.Constants;
 using brateRo.Common.Interfaces.Data;
 using brateRo.Common.Sharp.Model;
-using brateRo.Common.Sharp.Model.Sets;
 
 #endregion
 
@@ -17,7 +16,7 @@ namespace brateRo.Common.Sharp
     /// Supplies field and value mappings for one application, loading them lazily from settings
     /// access and caching them until resolved fields change.
     /// </summary>
-    public class NewMappingManager : INewMappingManager
+    public class NewMappingManager : INewMappingManager, IToExternalMappingManager, IToInternalMappingManager
     {
         #region Fields
 

@@ -256,12 +256,7 @@ namespace brateRo.Common.Sharp
 
         public string DefaultPath()
         {
-            string defaultPath = Path
-                .Combine(
-                Path.GetDirectoryName(Uri.UnescapeDataString(new Uri(Assembly.GetExecutingAssembly().CodeBase).AbsolutePath)), 
-                "Settings.xml");
-
-            return defaultPath;
+            return _defaultPath;
         }
 
         private IPeriod MergePeriods(IPeriod period1, IPeriod period2)

@@ -122,5 +122,16 @@ Public MustInherit Class SyncObject
         End Get
     End Property
 #End Region
+
+    ''' <summary>
+    ''' Sets DateUpdated from a date field value in the inner form (GlobalConstants.InnerDateTimeFormat,
+    ''' UTC), shown at this object's time zone offset. A blank or unreadable value leaves it as it is.
+    ''' </summary>
+    Protected Sub FillDateUpdated(ByVal dateValue As String)
+        Dim dteUtc As DateTime
+        If DateTime.TryParseExact(dateValue, Constants.GlobalConstants.InnerDateTimeFormat, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dteUtc) Then
+            m_dteDateUpdated = New DateTimeOffset(dteUtc + m_tspTimeZoneOffset, m_tspTimeZoneOffset)
+        End If
+    End Sub
 End Class
 End Namespace

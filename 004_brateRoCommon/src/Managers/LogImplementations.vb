@@ -124,7 +124,7 @@ Public Class NewLogAccess
     ''' Removes the recordsCount oldest records by SyncLogId. A count of 0 changes nothing, and a
     ''' count above the total removes every record.
     ''' </summary>
-    Public Sub DeleteFromStart(ByVal recordsCount As Int32)
+    Public Sub DeleteFromStart(ByVal recordsCount As Int32) Implements ILogAccess.DeleteFromStart
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
                 Sub()
                     Using objQModelContainer = m_logDBProvider.GetLogDB
@@ -142,7 +142,7 @@ Public Class NewLogAccess
                 End Sub)
     End Sub
 
-    Public Function GetRecordsCount() As Integer
+    Public Function GetRecordsCount() As Integer Implements ILogAccess.GetRecordsCount
         Dim intResult As Integer
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
             Sub()

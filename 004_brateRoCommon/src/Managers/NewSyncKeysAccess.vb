@@ -294,7 +294,7 @@ Namespace Managers
         ''' This only queues the delete, and the database changes at the next SubmitChanges on this
         ''' context. Nothing happens when key is Nothing or when no row has its SyncKeyId.
         ''' </summary>
-        Public Sub DeleteSyncKeyOnSubmit(key As ISyncKeys)
+        Public Sub DeleteSyncKeyOnSubmit(key As ISyncKeys) Implements ISyncKeysAccess.DeleteSyncKeyOnSubmit
             If key IsNot Nothing Then
                 ' The row is looked up by SyncKeyId because DeleteOnSubmit needs the instance this
                 ' context tracks, and key may be a different object.

@@ -8,6 +8,9 @@ namespace brateRo.Common.Interfaces.Constants
     {
         NoProxy = 0,
         SystemProxy = 1,
-        CustomProxy = 2
+        CustomProxy = 2,
+
+        DefaultProxy = SystemProxy,
+        ProxySettings = CustomProxy
     }
 }

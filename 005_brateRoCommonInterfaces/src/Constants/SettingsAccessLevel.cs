@@ -10,5 +10,14 @@ namespace brateRo.Common.Interfaces.Constants
         QAComplete = 1,
 
         JIRA = 2,
+
+        SourceSyncManager = QAComplete,
+        DestinationSyncManager = JIRA,
+        Sync = Application,
+        Internal = QAComplete,
+        Client = JIRA,
+        ProfileSetting = Application,
+        ZALNETIASetting = QAComplete,
+        JiraSetting = JIRA,
     }
 }

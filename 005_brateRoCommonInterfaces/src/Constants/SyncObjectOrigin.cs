@@ -9,6 +9,12 @@ namespace brateRo.Common.Interfaces.Constants
 
         Internal = 1,
 
-        External = 2
+        External = 2,
+
+        Undefined = Unknown,
+        ZALNETIA = Internal,
+        Jira = External,
+        Item = Internal,
+        ZalnetiaStudio = External
     }
 }

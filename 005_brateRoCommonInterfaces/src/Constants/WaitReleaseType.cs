@@ -8,5 +8,10 @@ namespace brateRo.Common.Interfaces.Constants
         Log = 0,
 
         Settings = 1,
+
+        Read = Log,
+        ReleaseOnSuccess = Settings,
+        SettingsDB = Settings,
+        Setting = Settings,
     }
 }
