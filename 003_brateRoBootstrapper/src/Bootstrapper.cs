@@ -13,7 +13,7 @@ using brateRo.ZALNETIA;
 using brateRo.Statistics;
 using RestSharp.Deserializers;
 using SimpleInjector;
-using SimpleInjector.Extensions.LifetimeScoping;
+using SimpleInjector.Lifestyles;
 
 namespace brateRo.Bootstrapper
 {
@@ -60,22 +60,22 @@ namespace brateRo.Bootstrapper
             var logDbStr = String.Format("Data Source={0}", Path.Combine(deployFolderPath, ConfigurationManager.ConnectionStrings["LogDB"].ConnectionString.Replace("Data Source=", "")));
 
             // One SqlCeEngine instance is shared by both database providers below.
-            container.RegisterSingle(new SqlCeEngine());
+            container.RegisterInstance(new SqlCeEngine());
 
             // Registered as a delegate because the connection string is computed here and cannot
             // be resolved by the container.
-            container.RegisterSingle<ISettingsDBProvider>(() => new SettingsDBAccess(container.GetInstance<SqlCeEngine>(), settingsDbStr));
-            container.RegisterSingle<ISettingsAccess, NewSettingsAccess>();
-            container.RegisterSingle<ISyncKeysAccess, NewSyncKeysAccess>();
+            container.RegisterSingleton<ISettingsDBProvider>(() => new SettingsDBAccess(container.GetInstance<SqlCeEngine>(), settingsDbStr));
+            container.RegisterSingleton<ISettingsAccess, NewSettingsAccess>();
+            container.RegisterSingleton<ISyncKeysAccess, NewSyncKeysAccess>();
 
-            container.RegisterSingle<ILogDBProvider>(() => new LogDBAccess(container.GetInstance<SqlCeEngine>(), logDbStr));
-            container.RegisterSingle<ILogAccess, NewLogAccess>();
-            container.RegisterSingle<IConflictResolver, ConflictResolver>();
+            container.RegisterSingleton<ILogDBProvider>(() => new LogDBAccess(container.GetInstance<SqlCeEngine>(), logDbStr));
+            container.RegisterSingleton<ILogAccess, NewLogAccess>();
+            container.RegisterSingleton<IConflictResolver, ConflictResolver>();
 
-            container.RegisterSingle<IQACSoapServiceFactory, ZALNETIASoapServiceFactory>();
-            container.RegisterSingle<IDeserializer, JiraResponseDeserializer>();
-            container.RegisterSingle<IServiceSettingManager>(() => new NewServiceSettingManager(Path.Combine(deployFolderPath, "Settings.xml")));
-            container.RegisterSingle<IProxyManager, ProxyManager>();
+            container.RegisterSingleton<IQACSoapServiceFactory, ZALNETIASoapServiceFactory>();
+            container.RegisterSingleton<IDeserializer, JiraResponseDeserializer>();
+            container.RegisterSingleton<IServiceSettingManager>(() => new NewServiceSettingManager(Path.Combine(deployFolderPath, "Settings.xml")));
+            container.RegisterSingleton<IProxyManager, ProxyManager>();
 
             // These direction counters are shared by the service and the configuration tool; only
             // the start, success and Saas counters differ per caller.
@@ -89,32 +89,31 @@ namespace brateRo.Bootstrapper
             // The statistics delegate captures statInitData by reference, so the direction
             // counters set above must be assigned before this object is first resolved; as written
             // they are set before registration.
-            container.RegisterSingle<IStatistics>(() => new Statistics.Statistics("http://www.softwarevendor.example/support/product_info.aspx", "{00000000-0000-0000-0000-000000000000}", statInitData));
+            container.RegisterSingleton<IStatistics>(() => new Statistics.Statistics("http://www.softwarevendor.example/support/product_info.aspx", "{00000000-0000-0000-0000-000000000000}", statInitData));
 
             // Lifetime-scoped services resolve only inside an active lifetime scope. Resolving
             // them outside one throws, so callers must begin a scope before each unit of work.
-            container.Register<IApplicationSettingsManager, ApplicationSettingsManager>(new LifetimeScopeLifestyle());
-            container.Register<IQACompleteSettingsManager, QACompleteSettingsManager>(new LifetimeScopeLifestyle());
-            container.Register<IJIRASettingsManager, JIRASettingsManager>(new LifetimeScopeLifestyle());
-            container.Register<ILogManager, LogManager>(new LifetimeScopeLifestyle());
-            container.Register<ISyncKeyManager, SyncKeyManager>(new LifetimeScopeLifestyle());
+            container.Register<IApplicationSettingsManager, ApplicationSettingsManager>(Lifestyle.Scoped);
+            container.Register<IQACompleteSettingsManager, QACompleteSettingsManager>(Lifestyle.Scoped);
+            container.Register<IJIRASettingsManager, JIRASettingsManager>(Lifestyle.Scoped);
+            container.Register<ILogManager, LogManager>(Lifestyle.Scoped);
+            container.Register<ISyncKeyManager, SyncKeyManager>(Lifestyle.Scoped);
 
-            container.RegisterLifetimeScope<IJiraConnectionFactory, JiraConnectionFactory>();
-            container.RegisterLifetimeScope<IQACSyncManager, NewSpSyncManager>();
-            container.RegisterLifetimeScope<IRestJIRASyncManager, RestJiraSyncManager>();
-            container.RegisterLifetimeScope<ISyncUniversal, SyncUniversal>();
-            container.RegisterLifetimeScope<SyncToBoth>();
-            container.RegisterLifetimeScope<SyncToInternal>();
-            container.RegisterLifetimeScope<SyncToExternal>();
-            container.RegisterLifetimeScope<SyncProcessSelector>();
-            // NewMappingManager backs three interfaces through separate registrations. Each
-            // registration gets its own scoped instance, so the three interfaces do not share
-            // state within a scope.
-            container.RegisterLifetimeScope<INewMappingManager, NewMappingManager>();
-            container.RegisterLifetimeScope<IToExternalMappingManager, NewMappingManager>();
-            container.RegisterLifetimeScope<IToInternalMappingManager, NewMappingManager>();
-            container.RegisterLifetimeScope<INewConverter, NewConverter>();
-            container.RegisterLifetimeScope<ISyncObjectMerge, HistoryMerge>();
+            container.Register<IJiraConnectionFactory, JiraConnectionFactory>(Lifestyle.Scoped);
+            container.Register<IQACSyncManager, NewSpSyncManager>(Lifestyle.Scoped);
+            container.Register<IRestJIRASyncManager, RestJiraSyncManager>(Lifestyle.Scoped);
+            container.Register<ISyncUniversal, SyncUniversal>(Lifestyle.Scoped);
+            container.Register<SyncToBoth>(Lifestyle.Scoped);
+            container.Register<SyncToInternal>(Lifestyle.Scoped);
+            container.Register<SyncToExternal>(Lifestyle.Scoped);
+            container.Register<SyncProcessSelector>(Lifestyle.Scoped);
+            // NewMappingManager backs three interfaces through separate registrations. They share
+            // one scoped instance, so the three interfaces see the same state within a scope.
+            container.Register<INewMappingManager, NewMappingManager>(Lifestyle.Scoped);
+            container.Register<IToExternalMappingManager, NewMappingManager>(Lifestyle.Scoped);
+            container.Register<IToInternalMappingManager, NewMappingManager>(Lifestyle.Scoped);
+            container.Register<INewConverter, NewConverter>(Lifestyle.Scoped);
+            container.Register<ISyncObjectMerge, HistoryMerge>(Lifestyle.Scoped);
         }
 
         public static void InitConfigTool(Container container, bool needsVerify)
