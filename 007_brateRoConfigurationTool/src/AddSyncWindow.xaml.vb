@@ -149,7 +149,7 @@ Public Class AddSyncWindow
                 settingValues = GetSyncSettings(GetType(Constants.ProfileSyncSettings))
             Case Constants.SettingsAccessLevel.ZALNETIASetting
                 culture = "en-US"
-                settingValues = GetSyncSettings(GetType(My.Resources.ZALNETIASyncSettings))
+                settingValues = GetSyncSettings(GetType(ZALNETIA.My.Resources.ZALNETIASyncSettings))
                 appName = "ZALNETIA"
                 entityName = "Bugs"
             Case Constants.SettingsAccessLevel.JiraSetting
@@ -179,9 +179,11 @@ Public Class AddSyncWindow
     Private Function GetSyncSettings(classType As Type) As List(Of String)
 
         Dim properties = classType.GetProperties()
+        ' Resource classes name their settings in properties, ProfileSyncSettings in constants.
         Dim values = (From oss In properties
                      Where oss.PropertyType Is GetType(String)
-                     Select (oss.GetValue(Nothing, Nothing))).Cast(Of String).ToList
+                     Select (oss.GetValue(Nothing, Nothing))).Concat(
+                     From fld In classType.GetFields() Where fld.IsLiteral AndAlso fld.FieldType Is GetType(String) Select fld.GetValue(Nothing)).Cast(Of String).ToList
         Return values
     End Function
 

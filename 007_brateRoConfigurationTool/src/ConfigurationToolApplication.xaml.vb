@@ -3,7 +3,7 @@ Option Strict On
 Option Infer Off
 
 Imports System.Windows
-Imports SimpleInjector.Extensions.LifetimeScoping
+Imports SimpleInjector.Lifestyles
 Imports brateRo.ConfigurationTool.Interfaces
 Imports brateRo.Common.Interfaces.Data
 Imports brateRo.Common.Interfaces
@@ -59,17 +59,18 @@ Public Class ConfigurationToolApplication
   Private Shared Sub Bootstrap()
     ' Create the SimpleInjector container.
     Dim diContainer As New Container()
+    diContainer.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
 
     ' Register your types, for instance:
-    diContainer.RegisterSingle(Of IApplicationSettingsData, ApplicationSettingsData)()
-    ' RegisterSingle shares one instance for the container's lifetime.
-    diContainer.RegisterSingle(Of IServiceUtils, ServiceUtils)()
+    diContainer.RegisterSingleton(Of IApplicationSettingsData, ApplicationSettingsData)()
+    ' RegisterSingleton shares one instance for the container's lifetime.
+    diContainer.RegisterSingleton(Of IServiceUtils, ServiceUtils)()
 
     ' Register global types / wire-up
     Bootstrapper.Bootstrapper.InitConfigTool(diContainer, False)
 
     ' Register per-scope types
-    diContainer.RegisterLifetimeScope(Of IProfileSettingsData, ProfileSettingsData)()
+    diContainer.Register(Of IProfileSettingsData, ProfileSettingsData)(Lifestyle.Scoped)
     ' Transient, so each resolve creates a new MappingFields.
     diContainer.Register(Of IMappingFields, MappingFields)()
 
@@ -98,9 +99,9 @@ Public Class ConfigurationToolApplication
   ''' </summary>
   ''' <returns></returns>
   <System.Diagnostics.DebuggerStepThrough()>
-  Public Shared Function GetLifetimeScope() As LifetimeScope
+  Public Shared Function GetLifetimeScope() As Scope
     ' Lifetime-scoped types such as IProfileSettingsData resolve only inside an active scope.
     ' The caller disposes the returned scope to end it.
-    Return m_Container.BeginLifetimeScope()
+    Return ThreadScopedLifestyle.BeginScope(m_Container)
   End Function
 End Class

@@ -7,7 +7,7 @@ Imports brateRo.Common.Exceptions
 Imports brateRo.Common.Interfaces
 Imports brateRo.Common.Interfaces.Data
 Imports brateRo.ConfigurationTool.Interfaces
-Imports SimpleInjector.Extensions.LifetimeScoping
+Imports SimpleInjector
 
 ''' <summary>
 ''' Main window of the configuration tool. Service, settings and app-management buttons are kept in
@@ -367,7 +367,7 @@ Public Class MainWindow
         Try
             ' Instances resolved inside this block belong to this lifetime scope, which ends when
             ' the block exits.
-            Using injectScope As LifetimeScope = ConfigurationToolApplication.GetLifetimeScope()
+            Using injectScope As Scope = ConfigurationToolApplication.GetLifetimeScope()
                 _applicationSettingsData.UpdateData()
 
                 Dim changableApp As ISyncApplications = _applicationSettingsData.SyncApplications.FirstOrDefault(Function(x) (x.SyncApplicationId = application.SyncApplicationId))
@@ -497,7 +497,7 @@ Public Class MainWindow
 
     Private Sub RunSyncOne(ByVal syncApp As SyncApplications)
         Try
-            Using injectScope As LifetimeScope = ConfigurationToolApplication.GetLifetimeScope()
+            Using injectScope As Scope = ConfigurationToolApplication.GetLifetimeScope()
                 Dim syncRunner As SyncRunner = ConfigurationToolApplication.GetInstance(Of SyncRunner)()
                 syncRunner.Application = syncApp
                 ' Progress messages are discarded. Results are read from the log afterwards.

@@ -26,7 +26,7 @@ Public Class ProfileSettingsData
     ''' manager's Initialize.
     ''' </summary>
     Public Sub UpdateMappingFieldsAndLookups(appId As Integer, Optional tempZalnetiaUrl As String = Nothing, Optional tempJiraUrl As String = Nothing, _
-                                             Optional tempZalnetiaProject As String = Nothing, Optional tempJiraProject As String = Nothing, Optional tempZalnetiaEntity As String = Nothing, Optional tempJiraEntity As String = Nothing)
+                                             Optional tempZalnetiaProject As String = Nothing, Optional tempJiraProject As String = Nothing, Optional tempZalnetiaEntity As String = Nothing, Optional tempJiraEntity As String = Nothing) Implements IProfileSettingsData.UpdateMappingFieldsAndLookups
         ' A fresh IMappingFields is resolved on each call, so field lists from an earlier call are
         ' dropped. If it resolves to Nothing, the field lists are skipped but the other lookups
         ' still load.
@@ -57,7 +57,7 @@ Public Class ProfileSettingsData
     ''' Nothing or empty. Saved mappings are checked against the external field names as they are
     ''' now.
     ''' </summary>
-    Public Function CheckMappings(appId As Integer) As Boolean
+    Public Function CheckMappings(appId As Integer) As Boolean Implements IProfileSettingsData.CheckMappings
         ' The mapping manager has to be initialized for appId before CheckMappingFields runs.
         DirectCast(_mappingManager, IInitializableByAppId).Initialize(appId)
         Dim err = _mappingManager.CheckMappingFields(DirectCast(m_externalManager, ISyncManager).GetNameFieldsForMapping())

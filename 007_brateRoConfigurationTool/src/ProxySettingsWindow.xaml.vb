@@ -54,6 +54,33 @@ Public Class ProxySettingsWindow
     End Sub
 
     ''' <summary>
+    ''' Profile mode: the controls edit the profile's own proxy rows (ProfileSyncSettings at the
+    ''' profile level), and OK stores the mode through the settings access. Profile settings have no
+    ''' bypass option, so that box is hidden.
+    ''' </summary>
+    Public Sub SetupProfile(profile As Common.Data.SyncApplications, settingsAccess As ISettingsAccess)
+        Dim profileSetting = Function(code As String) profile.SyncSettings.FirstOrDefault(Function(x) x.AccessLevel = _system And x.SettingCode = code)
+        Dim mode As Integer
+        Integer.TryParse(profileSetting(ProfileSyncSettings.ProxyMode).SettingValue, mode)
+        Select Case mode
+            Case ProxyMode.NoProxy
+                NoProxyRadio.IsChecked = True
+            Case ProxyMode.SystemProxy
+                SystemProxyRadio.IsChecked = True
+            Case ProxyMode.ProxySettings
+                CustomProxyRadio.IsChecked = True
+        End Select
+
+        ProxyAddressTextBox.DataContext = profileSetting(ProfileSyncSettings.ProxyAddress)
+        UseAuthCheckbox.DataContext = profileSetting(ProfileSyncSettings.ProxyUseAuth)
+        ProxyUsernameTextBox.DataContext = profileSetting(ProfileSyncSettings.ProxyUsername)
+        ProxyPasswordBox.Password = profileSetting(ProfileSyncSettings.ProxyPassword).SettingValue
+        BypassLocalCheckBox.Visibility = Visibility.Collapsed
+        _profile = profile
+        _settingsAccess = settingsAccess
+    End Sub
+
+    ''' <summary>
     ''' On load the radio is checked before the auth checkbox gets its value, so the fields start
     ''' disabled. If that value is true, its Checked handler enables them afterwards.
     ''' </summary>
@@ -82,10 +109,14 @@ Public Class ProxySettingsWindow
     End Sub
 
     ''' <summary>
-    ''' The settings object is updated only here; Cancel leaves it untouched.
+    ''' In global mode the settings object is updated only here; Cancel leaves it untouched.
     ''' </summary>
     Private Sub OkButton_Click(sender As Object, e As RoutedEventArgs)
-        GlobalOkPressed()
+        If _profile Is Nothing Then
+            GlobalOkPressed()
+        Else
+            ProfileOkPressed()
+        End If
         DialogResult = True
         Close()
     End Sub
@@ -153,7 +184,9 @@ Public Class ProxySettingsWindow
 
 
     Private Sub ProxyPasswordBox_OnPasswordChanged(sender As Object, e As RoutedEventArgs)
-
+        If _profile IsNot Nothing Then
+            ProfilePasswordChanged()
+        End If
     End Sub
 
     Private Sub ProfilePasswordChanged()

@@ -1,4 +1,4 @@
-Imports SimpleInjector.Extensions.LifetimeScoping
+Imports SimpleInjector
 
 ''' <summary>
 ''' Runs a single synchronization for one profile while the wait dialog is shown.
@@ -22,7 +22,7 @@ Public Class RunOnceWaitDialog
         End If
         ' The runner is resolved inside this scope, so scoped services last for this one run and
         ' end when the scope is disposed.
-        Using scope As LifetimeScope = ConfigurationToolApplication.GetLifetimeScope()
+        Using scope As Scope = ConfigurationToolApplication.GetLifetimeScope()
             Dim runner = ConfigurationToolApplication.GetInstance(Of SyncRunner)()
             runner.Application = Profile
             ' The progress callback ignores every report it receives.
@@ -33,6 +33,6 @@ Public Class RunOnceWaitDialog
 
     Protected Overrides Sub WaitStoppingLoaded()
         TitleMessage.Content =
-            Resources.InformationMessages.WaitForswpSyncDotNETRunOnce
+            Global.brateRo.ConfigurationTool.Resources.InformationMessages.WaitForswpSyncDotNETRunOnce
     End Sub
 End Class

@@ -30,6 +30,8 @@ Public NotInheritable Class SingleInstanceManager
 
     Protected Overrides Function OnStartup(e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) As Boolean
         m_App = New ConfigurationToolApplication
+        ' Loads the application resources (button template, tab brushes) the windows use.
+        m_App.InitializeComponent()
         m_App.Run()
         ' Returning False keeps the base class from running its own Windows Forms main loop.
         Return False

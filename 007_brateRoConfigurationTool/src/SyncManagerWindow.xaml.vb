@@ -5,7 +5,7 @@ Imports brateRo.Common.Data
 Imports brateRo.Common.Interfaces
 Imports brateRo.Common.Interfaces.Data
 Imports brateRo.ConfigurationTool.Interfaces
-Imports SimpleInjector.Extensions.LifetimeScoping
+Imports SimpleInjector
 Imports Microsoft.Win32
 Imports System.Xml.Linq
 
@@ -13,7 +13,7 @@ Partial Public Class SyncManagerWindow
 
     Private ReadOnly m_applicationSettingsData As IApplicationSettingsData
     Private ReadOnly m_settingsAccess As ISettingsAccess
-    Private m_lifeTimeScope As LifetimeScope
+    Private m_lifeTimeScope As Scope
 
     Private Sub Window_Loaded(sender As Object, e As RoutedEventArgs)
         ' The profile buttons start disabled. Selecting the first row below raises
