@@ -149,21 +149,21 @@ Partial Public Class SyncSettingsWindow
     ''' </summary>
     Private Sub ShowLookups(mapping As SyncMappings)
         m_shownMapping = mapping
-        If mapping Is Nothing OrElse Not (mapping.FieldType = Constants.FieldType.UserType OrElse Constants.FieldType.IsLookupType(mapping.FieldType)) Then
-            LookupMappingsDataGrid.ItemsSource = Nothing
-            LookupMappingsDataGrid.IsEnabled = False
-            Return
-        End If
-
-        SetMappingKeys(mapping)
+        LookupMappingsDataGrid.ItemsSource = Nothing
+        LookupMappingsDataGrid.IsEnabled = False
+        If mapping Is Nothing Then Return
         Dim isUser As Boolean = mapping.FieldType = Constants.FieldType.UserType
+        If Not (isUser OrElse Constants.FieldType.IsLookupType(mapping.FieldType)) Then Return
+        SetMappingKeys(mapping)
+        ' Value pairs are keyed by the fields of the mapping, so a mapping without both keys has none.
+        If Not isUser AndAlso (String.IsNullOrEmpty(mapping.InternalFieldKey) OrElse String.IsNullOrEmpty(mapping.ExternalFieldKey)) Then Return
+
         Dim shownLookups As New ObservableCollection(Of SyncLookupMappings)(m_lookups.Where(Function(x) If(isUser, x.IsUser, Not x.IsUser AndAlso x.InternalFieldKey = mapping.InternalFieldKey AndAlso x.ExternalFieldKey = mapping.ExternalFieldKey)))
         AddHandler shownLookups.CollectionChanged, AddressOf Lookups_CollectionChanged
         LookupMappingsDataGrid.Resources("InternalLookupValues") = ToItems(GetInternalValues(mapping))
         LookupMappingsDataGrid.Resources("ExternalLookupValues") = ToItems(GetExternalValues(mapping))
         LookupMappingsDataGrid.ItemsSource = shownLookups
-        ' Value pairs are keyed by the fields of the mapping, so a mapping without both keys has none.
-        LookupMappingsDataGrid.IsEnabled = isUser OrElse Not (String.IsNullOrEmpty(mapping.InternalFieldKey) OrElse String.IsNullOrEmpty(mapping.ExternalFieldKey))
+        LookupMappingsDataGrid.IsEnabled = True
     End Sub
 
     Private Function GetInternalValues(mapping As SyncMappings) As IEnumerable(Of KeyValuePair(Of String, String))
