@@ -510,6 +510,7 @@ Public Module ConditionExtensions
     ''' Only public fields are serialized; m_cache is private and left out. StringWriter reports
     ''' UTF-16, so the XML declaration names utf-16.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function ToXml(condition As Condition) As String
         Using writer = New StringWriter()
             Dim serializer = New XmlSerializer(GetType(Condition))

@@ -388,7 +388,7 @@ Public Class NewSpSyncManager
         Initialize(appId, Nothing, Nothing, Nothing)
     End Sub
 
-    Public Overloads Sub Initialize(ByVal appId As Integer, ByVal tempUrl As String, ByVal project As String, ByVal entityName As String)
+    Public Overloads Sub Initialize(ByVal appId As Integer, ByVal tempUrl As String, ByVal project As String, ByVal entityName As String) Implements IQACSyncManager.Initialize
         ' Runs once per instance: later calls return at once, even with other arguments. The
         ' second stage resets m_objService on failure so a later call tries again.
         If m_objService IsNot Nothing Then
@@ -464,7 +464,7 @@ Public Class NewSpSyncManager
         End Try
     End Sub
 
-    Public Function GetStatuses() As String()
+    Public Function GetStatuses() As String() Implements IQACSyncManager.GetStatuses
         Select Case m_strEntityName
             Case "Defects", "Bugs"
                 Try
@@ -1565,7 +1565,7 @@ Public Class NewSpSyncManager
                     If defects.Any() Then
                         ' Only ids the server returns are kept, so ids of items that no longer
                         ' exist drop out of the result.
-                        rslt.AddRange((From defect In defects Select defect.BugId.ToString()))
+                        rslt.AddRange((From defect In defects Select id = defect.BugId.ToString()))
                     End If
                     itemIds = itemIds.Skip(1000)
                 Case "TestCases", "Test Cases"
@@ -1575,7 +1575,7 @@ Public Class NewSpSyncManager
                     Dim selectOriginalIdCommand As String = builder.In("FunctSpecId", itemIds.Take(1000).ToArray).AsAnd.ToXml
                     Dim reqs = m_objService.FunctionalSpecs_LoadByCriteria(m_objAuthData, selectOriginalIdCommand, "FunctSpecId", 0, 0)
                     If reqs.Any() Then
-                        rslt.AddRange((From req In reqs Select req.FunctSpecId.ToString()))
+                        rslt.AddRange((From req In reqs Select id = req.FunctSpecId.ToString()))
                     End If
                     itemIds = itemIds.Skip(1000)
                 Case Else
