@@ -88,6 +88,12 @@ Public Class ZALNETIASoapServiceFactory
 
         Dim endpoint = New EndpointAddress(pswsUri)
         Dim pswsService = New ServiceSoapClient(wsBinding, endpoint)
+        ' Mono's WCF client reads a fault detail that matches no fault contract as ExceptionDetail and
+        ' fails on the server's <err Text="..."/>; declared as XElement, the fault arrives as a
+        ' FaultException, which Utils.GetSoapFaultDetails reads.
+        For Each operation In pswsService.Endpoint.Contract.Operations
+            operation.Faults.Add(New FaultDescription(operation.Name & "Fault") With {.DetailType = GetType(Xml.Linq.XElement)})
+        Next
 
         If (proxy IsNot Nothing) AndAlso (proxy.Credentials IsNot Nothing) Then
             ' The proxy credentials also become the client user name and password. Each call

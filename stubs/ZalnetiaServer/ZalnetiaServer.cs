@@ -51,8 +51,9 @@ namespace ZalnetiaServer
                 }
                 catch (Exception ex)
                 {
-                    var message = (ex is TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex).Message;
-                    if (!(ex.InnerException is SoapFault)) Console.Error.WriteLine(ex);
+                    var error = ex is TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
+                    var message = error.Message;
+                    if (!(error is SoapFault)) Console.Error.WriteLine(error);
                     reply = new XElement(XName.Get("Fault", SoapNs),
                         new XElement("faultcode", new XAttribute(XNamespace.Xmlns + "s", SoapNs), "s:Server"),
                         new XElement("faultstring", message),
@@ -86,7 +87,7 @@ namespace ZalnetiaServer
             var wrapped = parameters.Length == 1 && parameters[0].ParameterType.GetCustomAttribute<MessageContractAttribute>() != null;
             var inMembers = wrapped ? BodyMembers(parameters[0].ParameterType)
                 : parameters.Select(p => Member(p.Name, p.ParameterType, new XmlAttributes(p))).ToArray();
-            var args = (object[])Serializer(op, inMembers).Deserialize(call.CreateReader());
+            var args = (object[])Serializer(op, inMembers).Deserialize(XmlReader.Create(new StringReader(call.ToString())));
             service.CheckCredentials((AuthenticationData)args[0]);
             var result = handler.Invoke(service, args);
 
