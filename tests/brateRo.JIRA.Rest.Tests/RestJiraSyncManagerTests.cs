@@ -1,54 +1,123 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using System.Net;
 using System.Text;
 using brateRo.Common.Data;
 using brateRo.Common.Exceptions;
 using brateRo.Common.Interfaces;
+using brateRo.Common.Interfaces.Constants;
 using brateRo.Common.Interfaces.Data;
-using brateRo.JIRA.Rest.Deserialization;
+using SimpleInjector;
+using SimpleInjector.Lifestyles;
 using Xunit;
+using SettingsAccessLevel = brateRo.Common.Interfaces.Constants.SettingsAccessLevel;
+using SyncDirections = brateRo.Common.Interfaces.Constants.SyncDirections;
+
+// The tests share SettingsDB.sdf and LogDB.sdf beside the binaries.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
 
 namespace brateRo.JIRA.Rest.Tests
 {
     /// <summary>
-    /// The JIRA client against the stand-in, with hand-made settings, mappings, log and proxy.
+    /// What the tests share: the JIRA stand-in, a container built by the Bootstrapper as the service
+    /// builds it, and two profiles in the SettingsDB beside the tests whose JIRA settings point at the
+    /// stand-in, one with a wrong password. Disposing removes the profiles and the log they left.
     /// </summary>
-    public class RestJiraSyncManagerTests : IClassFixture<JiraServerFixture>
+    public sealed class JiraProfileFixture : IDisposable
     {
-        private readonly JiraServerFixture _server;
+        private readonly JiraServerFixture _server = new JiraServerFixture();
 
-        public RestJiraSyncManagerTests(JiraServerFixture server)
+        public JiraProfileFixture()
         {
-            _server = server;
+            try
+            {
+                Container = new Container();
+                Container.Options.DefaultScopedLifestyle = new ThreadScopedLifestyle();
+                Bootstrapper.Bootstrapper.InitService(Container, false);
+                AppId = AddProfile("JIRA stand-in", "admin");
+                WrongPasswordAppId = AddProfile("JIRA stand-in, wrong password", "wrong");
+            }
+            catch
+            {
+                // xunit disposes no fixture whose constructor failed; the stand-in must not outlive it.
+                _server.Dispose();
+                throw;
+            }
         }
 
-        private RestJiraSyncManager Connect(string password = "admin")
+        public Container Container { get; private set; }
+        public int AppId { get; private set; }
+        public int WrongPasswordAppId { get; private set; }
+
+        private int AddProfile(string name, string password)
         {
-            var settings = new Settings
+            var settings = Container.GetInstance<ISettingsAccess>();
+            var appId = settings.AddSyncApplicationItem(new SyncApplications { Name = name, Description = name, IsActive = "Y" }).SyncApplicationId;
+            settings.InsertSettingItem(appId, "SyncDirection", SyncDirections.ToExternal, SettingsAccessLevel.Application);
+            var jiraSettings = new Dictionary<string, string>
             {
-                Values =
-                {
-                    { "JiraWSDLLink", _server.Url }, { "JiraLogin", "admin" }, { "JiraPassword", password }, { "JiraProjectPKey", "SYNC" },
-                    { "EntityName", "Bug" }, { "LastUpdateField", "updated" }, { "CultureInfoName", "en-US" }
-                }
+                { "SyncManagerName", "JIRA" }, { "JiraWSDLLink", _server.Url }, { "JiraLogin", "admin" }, { "JiraPassword", password },
+                { "JiraProjectPKey", "SYNC" }, { "EntityName", "Bug" }, { "LastUpdateField", "updated" }, { "CultureInfoName", "en-US" }
             };
-            var mappings = new Mappings
+            foreach (var setting in jiraSettings)
+                settings.InsertSettingItem(appId, setting.Key, setting.Value, SettingsAccessLevel.JIRA);
+            // Internal field, JIRA field, type.
+            foreach (var mapping in new[] { "Title summary String", "Description description RichText", "Priority priority Priority", "Status status Status", "Severity customfield_10100 Lookup", "Tags labels StringArray" })
             {
-                Fields =
-                {
-                    { "summary", "String" }, { "description", "RichText" }, { "priority", "Priority" }, { "status", "Status" },
-                    { "customfield_10100", "Lookup" }, { "labels", "StringArray" }
-                }
-            };
-            var deserializer = new JiraResponseDeserializer();
-            var manager = new RestJiraSyncManager(settings, new Log(), mappings, new JiraConnectionFactory(deserializer), deserializer, new NoProxy());
-            manager.Initialize(1);
-            return manager;
+                var parts = mapping.Split(' ');
+                settings.InsertSyncMappingItem(new SyncMappings { SyncApplicationId = appId, SyncDirection = SyncDirections.ToBoth, InternalFieldKey = parts[0], InternalFieldName = parts[0], ExternalFieldKey = parts[1], ExternalFieldName = parts[1], FieldType = parts[2] });
+            }
+            settings.SaveWorkflowNodes(appId, new[]
+            {
+                new JiraWorkflowNodes { SyncApplicationId = appId, StartNodeId = "1", ArcId = "4", ArcName = "Start Progress", EndNodeId = "3", StartStatusId = "1", EndStatusId = "3" },
+                new JiraWorkflowNodes { SyncApplicationId = appId, StartNodeId = "3", ArcId = "5", ArcName = "Resolve Issue", EndNodeId = "5", StartStatusId = "3", EndStatusId = "5" }
+            });
+            return appId;
         }
 
-        private static ISyncObject Issue(RestJiraSyncManager jira, string summary, params string[] fields)
+        /// <summary>
+        /// Initialises the profile's managers in the current scope, as a sync pass does, and returns
+        /// the JIRA client.
+        /// </summary>
+        public IRestJIRASyncManager Connect(int appId)
+        {
+            Container.GetInstance<IApplicationSettingsManager>().Initialize(appId);
+            var jira = Container.GetInstance<IRestJIRASyncManager>();
+            jira.Initialize(appId);
+            return jira;
+        }
+
+        public void Dispose()
+        {
+            var settings = Container.GetInstance<ISettingsAccess>();
+            foreach (var appId in new[] { AppId, WrongPasswordAppId })
+            {
+                settings.DeleteJiraWorkflowNodes(appId);
+                settings.DeleteMapping(appId);
+                settings.DeleteSyncSettings(appId);
+                settings.DeleteSyncApplication(appId);
+            }
+            var log = Container.GetInstance<ILogAccess>();
+            log.DeleteFromStart(log.GetRecordsCount());
+            Container.Dispose();
+            _server.Dispose();
+        }
+    }
+
+    /// <summary>
+    /// The JIRA client resolved from the Bootstrapper's container for a profile that points at the
+    /// stand-in.
+    /// </summary>
+    public class RestJiraSyncManagerTests : IClassFixture<JiraProfileFixture>
+    {
+        private readonly JiraProfileFixture _profile;
+
+        public RestJiraSyncManagerTests(JiraProfileFixture profile)
+        {
+            _profile = profile;
+        }
+
+        private static ISyncObject Issue(IRestJIRASyncManager jira, string summary, params string[] fields)
         {
             var item = jira.GetEmptySyncObject(null);
             item.SetFieldValue("summary", summary);
@@ -58,107 +127,133 @@ namespace brateRo.JIRA.Rest.Tests
         }
 
         [Fact]
-        public void IssuesAreAddedReadUpdatedFoundByDateAndDeleted()
+        public void IssuesChangedAfterADateAreFoundAndOlderOnesAreNot()
         {
-            var jira = Connect();
-            var id = jira.AddItem(Issue(jira, "Login fails", "description", "<p>Steps  <i>below</i></p>", "priority", "2", "customfield_10100", "10201", "labels", "ui, login"));
-            var others = new[] { jira.AddItem(Issue(jira, "Second")), jira.AddItem(Issue(jira, "Third")) };
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                // JQL dates go to the minute, so the dates lie a minute either side of the changes,
+                // on the stand-in's clock, which keeps another time zone. Three issues take two pages.
+                var before = jira.GetServerTime().AddMinutes(-1);
+                var ids = new[] { jira.AddItem(Issue(jira, "First")), jira.AddItem(Issue(jira, "Second")), jira.AddItem(Issue(jira, "Third")) };
+                var after = jira.GetServerTime().AddMinutes(1);
 
-            var item = jira.GetItem(id);
-            Assert.Equal("Login fails", item.GetFieldValue("summary"));
-            Assert.Equal("Steps below", item.GetFieldValue("description"));
-            Assert.Equal("2", item.GetFieldValue("priority"));
-            Assert.Equal("10201", item.GetFieldValue("customfield_10100"));
-            Assert.Equal("ui, login", item.GetFieldValue("labels"));
-            Assert.Equal("1", item.GetFieldValue("status"));
-            Assert.StartsWith("SYNC-", item.GetFieldValue("issuekey"));
-            Assert.InRange(item.DateUpdated, DateTimeOffset.UtcNow.AddMinutes(-1), DateTimeOffset.UtcNow.AddMinutes(1));
-
-            // The server keeps its own time zone and pages by 2, so this also covers the date shift and paging.
-            var changed = jira.GetItemsFromDate(DateTimeOffset.UtcNow.AddMinutes(-2)).Select(x => x.SyncObjectId).ToList();
-            Assert.Subset(new HashSet<string>(changed), new HashSet<string>(others.Concat(new[] { id })));
-            Assert.Empty(jira.GetItemsFromDate(DateTimeOffset.UtcNow.AddMinutes(2)));
-
-            jira.UpdateItem(Issue(jira, "Login fails on Mono", "priority", "1", "status", "3"), id);
-            var history = jira.GetItemHistory(id);
-            Assert.Contains(history, h => h.FieldName == "summary" && h.OldValue == "Login fails" && h.NewValue == "Login fails on Mono");
-            Assert.Contains(history, h => h.FieldName == "priority" && h.OldValue == "Medium" && h.NewValue == "High");
-            Assert.Contains(history, h => h.FieldName == "status" && h.NewValue == "In Progress");
-            Assert.DoesNotContain(history, h => h.FieldName == "description");
-
-            jira.DeleteItem(others[0]);
-            Assert.Equal(new[] { id, others[1] }, jira.GetExistingItemIdsFromList(new[] { id, others[0], others[1] }));
-            Assert.Contains("jdoe", jira.GetUsers().Keys);
+                Assert.Subset(new HashSet<string>(jira.GetItemsFromDate(before).Select(x => x.SyncObjectId)), new HashSet<string>(ids));
+                Assert.Empty(jira.GetItemsFromDate(after).Select(x => x.SyncObjectId).Intersect(ids));
+            }
         }
 
         [Fact]
-        public void CommentsAndAttachmentsAreAddedReadAndDeleted()
+        public void AnAddedIssueIsReadBackWithItsMappedFields()
         {
-            var jira = Connect();
-            var issue = jira.GetItem(jira.AddItem(Issue(jira, "With children")));
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var item = jira.GetItem(jira.AddItem(Issue(jira, "Login fails", "description", "<p>Steps  <i>below</i></p>", "priority", "2", "customfield_10100", "10201", "labels", "ui, login")));
 
-            var note = jira.GetEmptySyncObject(null);
-            note.SetFieldValue("Body", "<b>Looks</b> fixed");
-            var comment = jira.AddChildItem(issue, note, 0);
-            Assert.Equal("Looks fixed", jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
-            note.SetFieldValue("Body", "Fixed for good");
-            Assert.Equal("Fixed for good", jira.UpdateChildItem(note, comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
-            Assert.Equal("admin", Assert.Single(jira.GetChildItemsForItem(issue, 0)).GetFieldValue("UpdateAuthor"));
-            jira.DeleteChildItem(issue, comment, 0);
-            Assert.Null(jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0));
+                Assert.Equal("Login fails", item.GetFieldValue("summary"));
+                Assert.Equal("Steps below", item.GetFieldValue("description"));
+                Assert.Equal("2", item.GetFieldValue("priority"));
+                Assert.Equal("10201", item.GetFieldValue("customfield_10100"));
+                Assert.Equal("ui, login", item.GetFieldValue("labels"));
+                Assert.Equal("1", item.GetFieldValue("status"));
+                Assert.StartsWith("SYNC-", item.GetFieldValue("issuekey"));
+                Assert.InRange(item.DateUpdated, DateTimeOffset.UtcNow.AddMinutes(-1), DateTimeOffset.UtcNow.AddMinutes(1));
+            }
+        }
 
-            var bytes = Encoding.UTF8.GetBytes("line 1\r\n\r\nline 3");
-            var attachment = jira.AddAttachmentToItem(bytes, "log.txt", issue);
-            Assert.Equal("log.txt", jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1).GetFieldValue("filename"));
-            Assert.Equal(bytes.Length.ToString(), Assert.Single(jira.GetChildItemsForItem(issue, 1)).GetFieldValue("size"));
-            Assert.Equal(bytes, jira.GetAttachmentData(attachment));
-            jira.DeleteChildItem(issue, attachment, 1);
-            Assert.Null(jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1));
+        [Fact]
+        public void AnUpdateShowsInTheItemHistory()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var id = jira.AddItem(Issue(jira, "Login fails", "description", "Steps", "priority", "2"));
+
+                // The status moves along the profile's workflow.
+                jira.UpdateItem(Issue(jira, "Login fails on Mono", "priority", "1", "status", "3"), id);
+
+                var history = jira.GetItemHistory(id);
+                Assert.Contains(history, h => h.FieldName == "summary" && h.OldValue == "Login fails" && h.NewValue == "Login fails on Mono");
+                Assert.Contains(history, h => h.FieldName == "priority" && h.OldValue == "Medium" && h.NewValue == "High");
+                Assert.Contains(history, h => h.FieldName == "status" && h.OldValue == "Open" && h.NewValue == "In Progress");
+                Assert.DoesNotContain(history, h => h.FieldName == "description");
+            }
+        }
+
+        [Fact]
+        public void CommentsAreAddedReadAndDeleted()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var issue = jira.GetItem(jira.AddItem(Issue(jira, "With a comment")));
+
+                var note = jira.GetEmptySyncObject(null);
+                note.SetFieldValue("Body", "<b>Looks</b> fixed");
+                var comment = jira.AddChildItem(issue, note, 0);
+                Assert.Equal("Looks fixed", jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
+                note.SetFieldValue("Body", "Fixed for good");
+                Assert.Equal("Fixed for good", jira.UpdateChildItem(note, comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
+                Assert.Equal("admin", Assert.Single(jira.GetChildItemsForItem(issue, 0)).GetFieldValue("UpdateAuthor"));
+
+                jira.DeleteChildItem(issue, comment, 0);
+                Assert.Null(jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0));
+            }
+        }
+
+        [Fact]
+        public void AttachmentsAreAddedReadAndDeleted()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var issue = jira.GetItem(jira.AddItem(Issue(jira, "With an attachment")));
+
+                var bytes = Encoding.UTF8.GetBytes("line 1\r\n\r\nline 3");
+                var attachment = jira.AddAttachmentToItem(bytes, "log.txt", issue);
+                Assert.Equal("log.txt", jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1).GetFieldValue("filename"));
+                Assert.Equal(bytes.Length.ToString(), Assert.Single(jira.GetChildItemsForItem(issue, 1)).GetFieldValue("size"));
+                Assert.Equal(bytes, jira.GetAttachmentData(attachment));
+
+                jira.DeleteChildItem(issue, attachment, 1);
+                Assert.Null(jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1));
+            }
+        }
+
+        [Fact]
+        public void ADeletedIssueIsGone()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var deleted = jira.AddItem(Issue(jira, "Duplicate"));
+                var kept = jira.AddItem(Issue(jira, "Original"));
+
+                jira.DeleteItem(deleted);
+
+                Assert.Equal(new[] { kept }, jira.GetExistingItemIdsFromList(new[] { deleted, kept }));
+            }
+        }
+
+        [Fact]
+        public void AssignableUsersAreListed()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                Assert.Equal("John Doe", _profile.Connect(_profile.AppId).GetUsers()["jdoe"]);
+            }
         }
 
         [Fact]
         public void AWrongPasswordEndsInAnAuthenticationError()
         {
-            var error = Assert.Throws<RestException>(() => Connect("wrong"));
-            Assert.Contains("401", error.Message);
-            Assert.Contains("wrong password", error.Message);
-        }
-
-        private class Settings : IJIRASettingsManager
-        {
-            public readonly Dictionary<string, string> Values = new Dictionary<string, string>();
-            public int ApplicationId { get; private set; }
-            public void Initialize(int appId) { ApplicationId = appId; }
-            public string GetSettingValue(string settingName) { return Values[settingName]; }
-
-            public IJiraWorkflowNodes[] GetJiraWorkflow()
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
             {
-                return new IJiraWorkflowNodes[]
-                {
-                    new JiraWorkflowNodes { ArcId = "4", ArcName = "Start Progress", StartStatusId = "1", EndStatusId = "3" },
-                    new JiraWorkflowNodes { ArcId = "5", ArcName = "Resolve Issue", StartStatusId = "3", EndStatusId = "5" }
-                };
+                var error = Assert.Throws<RestException>(() => _profile.Connect(_profile.WrongPasswordAppId));
+                Assert.Contains("401", error.Message);
+                Assert.Contains("wrong password", error.Message);
             }
-        }
-
-        private class Mappings : IToExternalMappingManager
-        {
-            public readonly Dictionary<string, string> Fields = new Dictionary<string, string>();
-            public void Initialize(int appId) { }
-            public Dictionary<string, string> GetExternalFieldsNameAndType() { return Fields; }
-        }
-
-        private class Log : ILogManager
-        {
-            public void WriteToLog(string message, string syncAction, string status, string internalPKValue, string externalPKValue) { Console.WriteLine(message); }
-            public void WriteMessageToLog(string message, string syncAction, string status) { Console.WriteLine(message); }
-            public List<ISyncLogs> GetErrorList() { return new List<ISyncLogs>(); }
-        }
-
-        private class NoProxy : IProxyManager
-        {
-            public IWebProxy GetProxy(ISettingsManager settingsManager) { return new WebProxy(); }
-            public IWebProxy GetGlobalProxy() { return new WebProxy(); }
         }
     }
 }
