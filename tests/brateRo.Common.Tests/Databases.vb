@@ -1,38 +1,45 @@
-Imports System.Data.SqlServerCe
 Imports System.IO
-Imports brateRo.Common.Managers
+Imports SimpleInjector
+Imports SimpleInjector.Lifestyles
+
+' Every test opens the same SettingsDB.sdf and LogDB.sdf beside the binaries, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The two databases of one test: copies of the empty SettingsDB.sdf and LogDB.sdf that the build
-''' puts beside the binaries, in a folder of their own, opened through 004's classes the way the
-''' Bootstrapper registers them (one SqlCeEngine shared by both providers, absolute paths).
+''' The two databases of one test, reached as the background service reaches them: the empty
+''' SettingsDB.sdf and LogDB.sdf the build made are copied over the ones beside the binaries, then a
+''' container set up by Bootstrapper.InitService hands out the services that open them.
 ''' </summary>
 Public NotInheritable Class Databases
     Implements IDisposable
 
-    Private ReadOnly m_folder As String
+    Public Shared ReadOnly BinFolder As String = Path.GetDirectoryName(New Uri(GetType(Databases).Assembly.CodeBase).LocalPath)
 
-    Public ReadOnly Property SettingsPath As String
-    Public ReadOnly Property LogPath As String
+    Private ReadOnly m_container As New Container()
+
+    Public ReadOnly Property SettingsPath As String = Path.Combine(BinFolder, "SettingsDB.sdf")
+    Public ReadOnly Property LogPath As String = Path.Combine(BinFolder, "LogDB.sdf")
     Public ReadOnly Property SettingsAccess As ISettingsAccess
     Public ReadOnly Property SyncKeysAccess As ISyncKeysAccess
     Public ReadOnly Property LogAccess As ILogAccess
 
     Public Sub New()
-        Dim strBinFolder As String = Path.GetDirectoryName(New Uri(GetType(Databases).Assembly.CodeBase).LocalPath)
-        m_folder = Path.Combine(Path.GetTempPath(), "brateRo.Common.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(m_folder)
-        SettingsPath = Path.Combine(m_folder, "SettingsDB.sdf")
-        LogPath = Path.Combine(m_folder, "LogDB.sdf")
-        File.Copy(Path.Combine(strBinFolder, "SettingsDB.sdf"), SettingsPath)
-        File.Copy(Path.Combine(strBinFolder, "LogDB.sdf"), LogPath)
+        File.Copy(EmptyDatabase("SettingsDB.sdf"), SettingsPath, True)
+        File.Copy(EmptyDatabase("LogDB.sdf"), LogPath, True)
 
-        Dim objEngine As New SqlCeEngine()
-        Dim objSettingsDBProvider As New SettingsDBAccess(objEngine, "Data Source=" & SettingsPath)
-        SettingsAccess = New NewSettingsAccess(objSettingsDBProvider)
-        SyncKeysAccess = New NewSyncKeysAccess(objSettingsDBProvider)
-        LogAccess = New NewLogAccess(New LogDBAccess(objEngine, "Data Source=" & LogPath))
+        m_container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
+        Bootstrapper.Bootstrapper.InitService(m_container, False)
+        SettingsAccess = m_container.GetInstance(Of ISettingsAccess)()
+        SyncKeysAccess = m_container.GetInstance(Of ISyncKeysAccess)()
+        LogAccess = m_container.GetInstance(Of ILogAccess)()
     End Sub
+
+    ''' <summary>
+    ''' The path of an empty database as the build made it (under EmptyDatabases beside the binaries).
+    ''' </summary>
+    Public Shared Function EmptyDatabase(ByVal fileName As String) As String
+        Return Path.Combine(BinFolder, "EmptyDatabases", fileName)
+    End Function
 
     ''' <summary>
     ''' Adds an active profile and returns its id.
@@ -42,7 +49,7 @@ Public NotInheritable Class Databases
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(m_folder, True)
+        m_container.Dispose()
     End Sub
 
 End Class

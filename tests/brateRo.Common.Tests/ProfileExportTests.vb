@@ -1,16 +1,23 @@
+Imports System.Data.SqlServerCe
+Imports System.IO
 Imports brateRo.Common.Data
+Imports brateRo.Common.Managers
 Imports SettingsAccessLevel = brateRo.Common.Interfaces.Constants.SettingsAccessLevel
 
 ''' <summary>
-''' Export of a profile to XML and its import into another settings database.
+''' Export of a profile to XML and its import into another settings database: a copy of the empty one,
+''' opened by 004's own classes (the container holds only one).
 ''' </summary>
 Public Class ProfileExportTests
 
     <Fact>
     Public Sub ProfileExportedFromOneDatabaseIsImportedIntoAnother()
-        Using objSource As New Databases(), objTarget As New Databases()
+        Using objSource As New Databases()
+            Dim strTargetPath As String = Path.Combine(Databases.BinFolder, "ImportTarget.sdf")
+            File.Copy(Databases.EmptyDatabase("SettingsDB.sdf"), strTargetPath, True)
+            Dim objTarget As ISettingsAccess = New NewSettingsAccess(New SettingsDBAccess(New SqlCeEngine(), "Data Source=" & strTargetPath))
             Dim objAccess As ISettingsAccess = objSource.SettingsAccess
-            objTarget.AddProfile("Other")
+            objTarget.AddSyncApplicationItem(New SyncApplications With {.Name = "Other", .Description = "", .IsActive = "Y"})
             Dim intAppId As Integer = objSource.AddProfile("Exported")
             objAccess.InsertSettingItem(intAppId, "SyncDirection", "Both", SettingsAccessLevel.Application)
             objAccess.InsertSettingItem(intAppId, "psWSUrl", "http://127.0.0.1:8090/psws", SettingsAccessLevel.QAComplete)
@@ -30,14 +37,14 @@ Public Class ProfileExportTests
                 .EndNodeId = "2", .EndNodeName = "Resolved", .EndStatusId = "20"}})
 
             Dim objExport As XDocument = objAccess.GetXMLData(intAppId)
-            objTarget.SettingsAccess.LoadXMLData(objExport)
+            objTarget.LoadXMLData(objExport)
 
-            objTarget.SettingsAccess.RereadDatabase()
-            Dim intImportedId As Integer = objTarget.SettingsAccess.GetApplications().Single(Function(a) a.Name = "Exported").SyncApplicationId
-            Dim objReexport As XDocument = objTarget.SettingsAccess.GetXMLData(intImportedId)
+            objTarget.RereadDatabase()
+            Dim intImportedId As Integer = objTarget.GetApplications().Single(Function(a) a.Name = "Exported").SyncApplicationId
+            Dim objReexport As XDocument = objTarget.GetXMLData(intImportedId)
             objReexport.Root.SetAttributeValue("id", intAppId)
             Assert.Equal(objExport.ToString(), objReexport.ToString())
-            Assert.Equal("", objTarget.SettingsAccess.GetSettings(intImportedId, SettingsAccessLevel.JIRA).Single().SettingValue)
+            Assert.Equal("", objTarget.GetSettings(intImportedId, SettingsAccessLevel.JIRA).Single().SettingValue)
         End Using
     End Sub
 
