@@ -732,15 +732,17 @@ Public Class NewSpSyncManager
                         Result = Nothing
                     Else
                         ' HTML entities coming from the service are decoded here. On the way
-                        ' back, values are encoded by ConvertLettersToUnicodeCode.
-                        Result = HttpUtility.HtmlDecode(spFieldValue.ToString())
+                        ' back, values are encoded by ConvertLettersToUnicodeCode. WebUtility, as
+                        ' HttpUtility on Mono swaps in the web configuration system and the
+                        ' program's app.config (connection strings, PsWsSoap binding) is lost.
+                        Result = WebUtility.HtmlDecode(spFieldValue.ToString())
                     End If
 
                 Case "RichText"
                     If Len(spFieldValue.ToString().Trim) = 0 Then
                         Result = Nothing
                     Else
-                        Result = HttpUtility.HtmlDecode(spFieldValue.ToString())
+                        Result = WebUtility.HtmlDecode(spFieldValue.ToString())
                         ' Order matters. A line feed already followed by the HtmlTagBr text is
                         ' collapsed first so it does not produce two tags. Then the LF+CR pair
                         ' is replaced, then any remaining LF. A CRLF is not the LF+CR pair:

@@ -1,134 +1,205 @@
 Imports System.Net
 Imports System.Net.Sockets
 
+' The tests share the bin's SettingsDB.sdf and LogDB.sdf, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
-''' NewSpSyncManager over the WCF client against the ZALNETIA stand-in (stubs/ZalnetiaServer),
-''' started here as `mono ZalnetiaServer.exe &lt;port&gt;`; profile settings and mappings come from
-''' small fakes.
+''' NewSpSyncManager as the service reaches it: resolved for IQACSyncManager in a scope of the
+''' Bootstrapper's container and initialised for a profile in the bin's SettingsDB whose ZALNETIA
+''' settings point at the stand-in (stubs/ZalnetiaServer), started here as
+''' `mono ZalnetiaServer.exe &lt;port&gt;`. Each test has its own stand-in and profile; the profile and
+''' the log rows are removed at the end.
 ''' </summary>
 Public Class ZalnetiaClientTests
     Implements IDisposable
 
     Private ReadOnly m_server As Process
-    Private ReadOnly m_settings As Dictionary(Of String, String)
+    Private ReadOnly m_container As Container
+    Private ReadOnly m_settingsAccess As ISettingsAccess
+    Private ReadOnly m_appId As Integer
 
     Public Sub New()
         Dim probe = New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
+
+        m_container = New Container()
+        m_container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
+        Bootstrapper.Bootstrapper.InitService(m_container, False)
+        m_settingsAccess = m_container.GetInstance(Of ISettingsAccess)()
+
+        ' The profile's direction (the log records it) and the ZALNETIA-level settings the
+        ' configuration tool writes for a new profile.
+        m_appId = m_settingsAccess.AddSyncApplicationItem(New SyncApplications With {.Name = "ZALNETIA stand-in", .Description = "ZALNETIA client tests", .IsActive = "Y"}).SyncApplicationId
+        m_settingsAccess.InsertSettingItem(m_appId, ProfileSyncSettings.SyncDirection, "Both", SettingsAccessLevel.Application)
+        Dim settings As New Dictionary(Of String, String) From {
+            {ZALNETIASyncSettings.psWSWebReferenceUrl, "http://127.0.0.1:" & port & "/psws/psWS.asmx"},
+            {ZALNETIASyncSettings.psWSAppCode, "brateRo-local"}, {ZALNETIASyncSettings.psWSPassCode, "local-pass"},
+            {ZALNETIASyncSettings.psWSDeptId, "1"}, {ZALNETIASyncSettings.psWSProjId, "1"}, {ZALNETIASyncSettings.psWSUserId, "1"},
+            {ZALNETIASyncSettings.EntityName, "Bugs"}, {ZALNETIASyncSettings.LastUpdateField, "DateUpdated"},
+            {ZALNETIASyncSettings.CultureInfoName, "en-US"}, {ZALNETIASyncSettings.SyncManagerName, "ZALNETIA"},
+            {ZALNETIASyncSettings.SyncingExternalMask, "https://[jira server host]/browse/{CustomX}"},
+            {ZALNETIASyncSettings.SyncingBugTrackerName, "JIRA"},
+            {ZALNETIASyncSettings.PKName, String.Empty}, {ZALNETIASyncSettings.WhereClause, String.Empty}}
+        For Each setting In settings
+            m_settingsAccess.InsertSettingItem(m_appId, setting.Key, setting.Value, SettingsAccessLevel.QAComplete)
+        Next
+        For Each mapping In {({"Title", "summary", FieldType.StringType}), ({"Description", "description", FieldType.RichTextType}), ({"StatusCode", "status", FieldType.StatusType})}
+            m_settingsAccess.InsertSyncMappingItem(New SyncMappings With {.SyncApplicationId = m_appId, .SyncDirection = "Both", .IsNoteMapping = False,
+                .InternalFieldKey = mapping(0), .InternalFieldName = mapping(0), .FieldType = mapping(2), .ExternalFieldKey = mapping(1), .ExternalFieldName = mapping(1)})
+        Next
+
+        ' Started last, so a failure above leaves no server running.
         m_server = Process.Start(New ProcessStartInfo("mono", "ZalnetiaServer.exe " & port) With {
             .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory, .UseShellExecute = False, .RedirectStandardOutput = True})
         m_server.StandardOutput.ReadLine()
-        m_settings = New Dictionary(Of String, String) From {
-            {"psWSWebReferenceUrl", "http://127.0.0.1:" & port & "/psws/psWS.asmx"}, {"psWSAppCode", "brateRo-local"},
-            {"psWSPassCode", "local-pass"}, {"psWSDeptId", "1"}, {"psWSProjId", "1"}, {"psWSUserId", "1"},
-            {"EntityName", "Bugs"}, {"LastUpdateField", "DateUpdated"}, {"CultureInfoName", "en-US"},
-            {"Syncing-ExternalMask", ""}, {"Syncing-BugTrackerName", ""}}
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_server.Kill()
         m_server.WaitForExit()
+        m_settingsAccess.DeleteMapping(m_appId)
+        m_settingsAccess.DeleteSyncSettings(m_appId)
+        m_settingsAccess.DeleteSyncApplication(m_appId)
+        ' This project's LogDB holds only the rows its tests write.
+        Dim logAccess = m_container.GetInstance(Of ILogAccess)()
+        logAccess.DeleteFromStart(logAccess.GetRecordsCount())
+        m_container.Dispose()
     End Sub
 
-    Private Function NewManager() As NewSpSyncManager
-        Dim manager = New NewSpSyncManager(New FakeSettings(m_settings), New FakeMappings(), New FakeLog(), New ZALNETIASoapServiceFactory(), New FakeProxy())
-        manager.Initialize(1)
+    ''' <summary>
+    ''' Inside a scope, as SyncRunner.Sync starts a pass: the profile's settings, then the ZALNETIA
+    ''' manager.
+    ''' </summary>
+    Private Function NewManager() As IQACSyncManager
+        m_container.GetInstance(Of IApplicationSettingsManager)().Initialize(m_appId)
+        Dim manager = m_container.GetInstance(Of IQACSyncManager)()
+        manager.Initialize(m_appId)
         Return manager
     End Function
 
-    Private Shared Function Bug(manager As NewSpSyncManager, originalId As String, title As String) As ISyncObject
+    Private Shared Function Bug(manager As IQACSyncManager, originalId As String, title As String) As ISyncObject
         Dim item = manager.GetEmptySyncObject(originalId)
         item.SetFieldValue("Title", title)
         item.SetFieldValue("Description", "Steps")
         Return item
     End Function
 
+    ''' <summary>
+    ''' Without an external mask the strict XMLConditionGT template is sent, with one the
+    ''' XMLConditionGtOrEquOrNull template.
+    ''' </summary>
+    <Theory>
+    <InlineData("")>
+    <InlineData("https://[jira server host]/browse/{CustomX}")>
+    Public Sub ItemsFromDateAreThoseChangedAfterIt(externalMask As String)
+        m_settingsAccess.UpdateSettingItem(m_appId, ZALNETIASyncSettings.SyncingExternalMask, externalMask, SettingsAccessLevel.QAComplete)
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            manager.AddItem(Bug(manager, "101", "Older"))
+            Threading.Thread.Sleep(50)
+            Dim since = DateTimeOffset.Now
+            Threading.Thread.Sleep(50)
+            Dim newer = manager.AddItem(Bug(manager, "102", "Newer"))
+
+            Assert.Equal({newer}, manager.GetItemsFromDate(since).Select(Function(i) i.SyncObjectId))
+        End Using
+    End Sub
+
     <Fact>
-    Public Sub ManagerReadsAndWritesItemsNotesAndAttachments()
-        Dim manager = NewManager()
-        Dim first = manager.AddItem(Bug(manager, "101", "First"))
-        Threading.Thread.Sleep(50)
-        Dim since = DateTimeOffset.Now
-        Threading.Thread.Sleep(50)
-        Dim second = manager.AddItem(Bug(manager, "102", "Second"))
+    Public Sub AddedBugIsReadBack()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim id = manager.AddItem(Bug(manager, "101", "Crash on start"))
 
-        Assert.Equal({second}, manager.GetItemsFromDate(since).Select(Function(i) i.SyncObjectId))
-        Assert.Equal("Second", manager.GetItem(second).GetFieldValue("Title"))
+            Dim item = manager.GetItem(id)
+            Assert.Equal({"Crash on start", "Steps"}, {item.GetFieldValue("Title"), item.GetFieldValue("Description")})
+        End Using
+    End Sub
 
-        manager.UpdateItem(Bug(manager, "102", "Second, renamed"), second)
-        Dim change = manager.GetItemHistory(second).Single()
-        Assert.Equal({"Title", "Second", "Second, renamed"}, {change.FieldName, change.OldValue, change.NewValue})
+    <Fact>
+    Public Sub UpdatedFieldShowsInHistory()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim id = manager.AddItem(Bug(manager, "101", "Crash"))
 
-        Dim parent = manager.GetItem(first)
-        Dim noteSource = manager.GetEmptySyncObject("7")
-        noteSource.SetFieldValue("Description", "A note")
-        Dim note = manager.AddChildItem(parent, noteSource, 0)
-        Assert.Equal("A note", manager.GetChildItem(note.SyncObjectId, first, 0).GetFieldValue("Description"))
-        manager.DeleteChildItem(parent, note, 0)
-        Assert.Empty(manager.GetChildItemsForItem(parent, 0))
+            manager.UpdateItem(Bug(manager, "101", "Crash on start"), id)
+            Assert.Equal("Crash on start", manager.GetItem(id).GetFieldValue("Title"))
+            Dim change = manager.GetItemHistory(id).Single()
+            Assert.Equal({"Title", "Crash", "Crash on start"}, {change.FieldName, change.OldValue, change.NewValue})
+        End Using
+    End Sub
 
-        Dim attachment = manager.AddAttachmentToItem({1, 2, 3}, "logs/1.txt", parent)
-        Assert.Equal("logs_1.txt", manager.GetChildItem(attachment.SyncObjectId, first, 1).GetFieldValue("FileName"))
-        Assert.Equal({CByte(1), CByte(2), CByte(3)}, manager.GetAttachmentData(attachment))
-        manager.DeleteChildItem(parent, attachment, 1)
-        Assert.Empty(manager.GetChildItemsForItem(parent, 1))
+    <Fact>
+    Public Sub NoteIsAddedReadAndDeleted()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim parent = manager.GetItem(manager.AddItem(Bug(manager, "101", "Crash")))
+            Dim source = manager.GetEmptySyncObject("7")
+            source.SetFieldValue("Description", "A note")
 
-        Assert.Equal({first & ">101", second & ">102"}, manager.GetSynchronizedKeys().Select(Function(k) k.InternalPKValue & ">" & k.ExternalPKValue))
-        manager.DeleteItem(first)
-        Assert.Equal({second}, manager.GetExistingItemIdsFromList({first, second}))
+            Dim note = manager.AddChildItem(parent, source, ChildEntityType.Notes)
+            Assert.Equal("A note", manager.GetChildItem(note.SyncObjectId, parent.SyncObjectId, ChildEntityType.Notes).GetFieldValue("Description"))
+            manager.DeleteChildItem(parent, note, ChildEntityType.Notes)
+            Assert.Empty(manager.GetChildItemsForItem(parent, ChildEntityType.Notes))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AttachmentIsAddedReadAndDeleted()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim parent = manager.GetItem(manager.AddItem(Bug(manager, "101", "Crash")))
+
+            Dim attachment = manager.AddAttachmentToItem({1, 2, 3}, "logs/1.txt", parent)
+            Assert.Equal("logs_1.txt", manager.GetChildItem(attachment.SyncObjectId, parent.SyncObjectId, ChildEntityType.Attachments).GetFieldValue("FileName"))
+            Assert.Equal({CByte(1), CByte(2), CByte(3)}, manager.GetAttachmentData(attachment))
+            manager.DeleteChildItem(parent, attachment, ChildEntityType.Attachments)
+            Assert.Empty(manager.GetChildItemsForItem(parent, ChildEntityType.Attachments))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeletedBugIsGone()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim id = manager.AddItem(Bug(manager, "101", "Crash"))
+
+            manager.DeleteItem(id)
+            Assert.Throws(Of ZalnetiaException)(Function() manager.GetItem(id))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExistingIdsAreThoseOnTheServer()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim id = manager.AddItem(Bug(manager, "101", "Crash"))
+
+            Assert.Equal({id}, manager.GetExistingItemIdsFromList({"0", id}))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SynchronizedKeysAreTheLinkedBugs()
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim manager = NewManager()
+            Dim linked = manager.AddItem(Bug(manager, "101", "From JIRA"))
+            manager.AddItem(Bug(manager, String.Empty, "Not linked"))
+
+            Assert.Equal({linked & ">101"}, manager.GetSynchronizedKeys().Select(Function(k) k.InternalPKValue & ">" & k.ExternalPKValue))
+        End Using
     End Sub
 
     <Fact>
     Public Sub WrongPassCodeEndsInZalnetiaException()
-        m_settings("psWSPassCode") = "wrong"
-        Dim failure = Assert.Throws(Of ZalnetiaException)(Function() NewManager())
-        Assert.Equal("Invalid AppCode or PassCode.", failure.Message)
+        m_settingsAccess.UpdateSettingItem(m_appId, ZALNETIASyncSettings.psWSPassCode, "wrong", SettingsAccessLevel.QAComplete)
+        Using ThreadScopedLifestyle.BeginScope(m_container)
+            Dim failure = Assert.Throws(Of ZalnetiaException)(Function() NewManager())
+            Assert.Equal("Invalid AppCode or PassCode.", failure.Message)
+        End Using
     End Sub
-
-    Private Class FakeSettings
-        Implements IQACompleteSettingsManager
-        Private ReadOnly m_values As Dictionary(Of String, String)
-        Public Sub New(values As Dictionary(Of String, String))
-            m_values = values
-        End Sub
-        Public ReadOnly Property ApplicationId As Integer Implements ISettingsManager.ApplicationId
-        Public Sub Initialize(appId As Integer) Implements IInitializableByAppId.Initialize
-        End Sub
-        Public Function GetSettingValue(settingName As String) As String Implements ISettingsManager.GetSettingValue
-            Return m_values(settingName)
-        End Function
-    End Class
-
-    Private Class FakeMappings
-        Implements IToInternalMappingManager
-        Public Sub Initialize(appId As Integer) Implements IInitializableByAppId.Initialize
-        End Sub
-        Public Function GetInternalFieldsNameAndType() As Dictionary(Of String, String) Implements IToInternalMappingManager.GetInternalFieldsNameAndType
-            Return New Dictionary(Of String, String) From {{"Title", "String"}, {"Description", "RichText"}, {"StatusCode", "Lookup"}}
-        End Function
-    End Class
-
-    Private Class FakeLog
-        Implements ILogManager
-        Public Sub WriteToLog(message As String, syncAction As String, status As String, internalPKValue As String, externalPKValue As String) Implements ILogManager.WriteToLog
-        End Sub
-        Public Sub WriteMessageToLog(message As String, syncAction As String, status As String) Implements ILogManager.WriteMessageToLog
-        End Sub
-        Public Function GetErrorList() As List(Of ISyncLogs) Implements ILogManager.GetErrorList
-            Return New List(Of ISyncLogs)
-        End Function
-    End Class
-
-    Private Class FakeProxy
-        Implements IProxyManager
-        Public Function GetProxy(settingsManager As ISettingsManager) As IWebProxy Implements IProxyManager.GetProxy
-            Return Nothing
-        End Function
-        Public Function GetGlobalProxy() As IWebProxy Implements IProxyManager.GetGlobalProxy
-            Return Nothing
-        End Function
-    End Class
 
 End Class
