@@ -48,30 +48,31 @@ Public Class SyncRunner
     End Sub
 
     ''' <summary>
-    ''' Initialization, the mapping check and the SaaS test run before the outer Try. Exceptions
-    ''' there leave Sync without reaching eventLogPostMessage or the error e-mail.
+    ''' A failure while initializing the managers (a server that does not answer), checking the
+    ''' mappings or resolving the direction and the sync process is logged as "Initialization",
+    ''' posted and mailed like a failure of the sync itself.
     ''' </summary>
     Public Sub Sync(eventLogPostMessage As Action(Of String))
-        'инициализация классов
-        Array.ForEach(m_initializable, Sub(item) item.Initialize(Application.SyncApplicationId))
-        'проверка полей на баги (если сетевые, вывод в лог обнаруженные поля, вкладка End Sync, колонка Message)
-        Dim networkFields As IEnumerable(Of String) = m_newMappingManager.CheckMappingFields(m_jiraSyncManager.GetNameFieldsForMapping()).ToList()
-
-        'добавление проигнорированных полей в ResolvedFields 
-        m_newMappingManager.ResolvedFields = m_jiraSyncManager.ResolveMissedFields(networkFields)
-
-        ' This is counted before the direction is known, so failed runs are counted too.
-        m_statistics.StartSyncCounter.IncCounter()
-
-        'Получение ссылки на ZALNETIA/Saas
-        Dim zalnetiaServiceUrl As String = m_zalnetiaSettingsManager.GetSettingValue(ZALNETIASyncSettings.psWSWebReferenceUrl)
-        If LinkIsSaas(zalnetiaServiceUrl) Then
-            m_statistics.SaasSyncCounter.IncCounter()
-        End If
-
-        ' This catches failures while resolving the direction or the sync process, logged as
-        ' "Initialization" without a stack trace.
+        ' This catches failures of the initialization, the mapping check and the choice of the sync
+        ' process, logged as "Initialization" without a stack trace.
         Try
+            'инициализация классов
+            Array.ForEach(m_initializable, Sub(item) item.Initialize(Application.SyncApplicationId))
+            'проверка полей на баги (если сетевые, вывод в лог обнаруженные поля, вкладка End Sync, колонка Message)
+            Dim networkFields As IEnumerable(Of String) = m_newMappingManager.CheckMappingFields(m_jiraSyncManager.GetNameFieldsForMapping()).ToList()
+
+            'добавление проигнорированных полей в ResolvedFields 
+            m_newMappingManager.ResolvedFields = m_jiraSyncManager.ResolveMissedFields(networkFields)
+
+            ' This is counted before the direction is known, so failed runs are counted too.
+            m_statistics.StartSyncCounter.IncCounter()
+
+            'Получение ссылки на ZALNETIA/Saas
+            Dim zalnetiaServiceUrl As String = m_zalnetiaSettingsManager.GetSettingValue(ZALNETIASyncSettings.psWSWebReferenceUrl)
+            If LinkIsSaas(zalnetiaServiceUrl) Then
+                m_statistics.SaasSyncCounter.IncCounter()
+            End If
+
             Dim syncDirection As String = m_settingsManager.GetSyncDirection()
             Dim syncProces As ISyncProcess = m_syncProcessFactory.GetSyncProcess(syncDirection)
 

@@ -1,5 +1,6 @@
 Imports System.ServiceProcess
 Imports System.Threading
+Imports System.Web.Util
 Imports brateRo.Common.Interfaces
 Imports brateRo.Common.Interfaces.Data
 Imports brateRo.Common.Sharp.Extensions
@@ -33,14 +34,26 @@ Public Class SyncService
     End Sub
 
     Protected Overrides Sub OnStart(args As String())
-        m_container = New Container()
-        m_container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
-        Bootstrapper.Bootstrapper.InitService(m_container, True)
+        m_container = CreateContainer()
         m_container.GetInstance(Of IStatistics)().EnableCounters(True)
 
         m_worker = New Thread(AddressOf RunSchedule) With {.IsBackground = True}
         m_worker.Start()
     End Sub
+
+    ''' <summary>
+    ''' The service's container. The encoder is set first: on Mono the first use of HttpUtility (009
+    ''' decodes what it reads with it) otherwise puts the web configuration in the place of the
+    ''' service's .config for the rest of the process, so no connection strings and no PsWsSoap
+    ''' binding are found from then on.
+    ''' </summary>
+    Public Shared Function CreateContainer() As Container
+        HttpEncoder.Current = New HttpEncoder()
+        Dim container As New Container()
+        container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
+        Bootstrapper.Bootstrapper.InitService(container, True)
+        Return container
+    End Function
 
     ''' <summary>
     ''' A plain stop does not wait for the pass that is running.
@@ -66,20 +79,28 @@ Public Class SyncService
             If Not IsSyncDisabled(serviceSettings, intervalStart) Then
                 SyncActiveProfiles()
             End If
-            Dim nextStart As DateTime = intervalStart.AddMinutes(Integer.Parse(serviceSettings.Interval))
-            Dim waitTime As TimeSpan = nextStart - DateTime.Now
-            If waitTime < TimeSpan.Zero Then waitTime = TimeSpan.Zero
-            If m_endRequested.WaitOne(waitTime) Then Exit Do
+            If m_endRequested.WaitOne(TimeToNextInterval(serviceSettings, intervalStart, DateTime.Now)) Then Exit Do
         Loop
     End Sub
 
     ''' <summary>
-    ''' True when the time of day falls in one of the disabled periods; a period that runs past
-    ''' midnight is split there first.
+    ''' The wait from now to the start of the next interval, counted from the start of this one; no
+    ''' wait when the pass took longer than the interval.
+    ''' </summary>
+    Public Shared Function TimeToNextInterval(serviceSettings As IServiceSettingsInfo, intervalStart As DateTime, now As DateTime) As TimeSpan
+        Dim waitTime As TimeSpan = intervalStart.AddMinutes(Integer.Parse(serviceSettings.Interval)) - now
+        If waitTime < TimeSpan.Zero Then waitTime = TimeSpan.Zero
+        Return waitTime
+    End Function
+
+    ''' <summary>
+    ''' True when the minute of the day falls in one of the disabled periods (given to the minute,
+    ''' both ends included); a period that runs past midnight is split there first.
     ''' </summary>
     Public Shared Function IsSyncDisabled(serviceSettings As IServiceSettingsInfo, time As DateTime) As Boolean
         serviceSettings.SplitByNoon()
-        Return serviceSettings.Times.Any(Function(period) period.PeriodStartTime.TimeOfDay <= time.TimeOfDay AndAlso time.TimeOfDay <= period.PeriodEndTime.TimeOfDay)
+        Dim minute As New TimeSpan(time.Hour, time.Minute, 0)
+        Return serviceSettings.Times.Any(Function(period) period.PeriodStartTime.TimeOfDay <= minute AndAlso minute <= period.PeriodEndTime.TimeOfDay)
     End Function
 
     ''' <summary>

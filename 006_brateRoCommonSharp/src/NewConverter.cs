@@ -101,11 +101,11 @@ namespace brateRo.Common.Sharp
         {
             switch (targetOrigin)
             {
-                case SyncObjectOrigin.Jira:
-                    // When the target is the tracker, the source is matched on ExternalValue and
-                    // InternalValue is returned. The ZALNETIA case below does the reverse.
-                    return GetConvertedValue(lm => lm.ExternalValue, lm => lm.InternalValue, mapping, sourceValue, preferrableValue);
                 case SyncObjectOrigin.ZALNETIA:
+                    // When the target is ZALNETIA, the source is a tracker value, matched on
+                    // ExternalValue, and InternalValue is returned. The JIRA case below does the reverse.
+                    return GetConvertedValue(lm => lm.ExternalValue, lm => lm.InternalValue, mapping, sourceValue, preferrableValue);
+                case SyncObjectOrigin.Jira:
                     return GetConvertedValue(lm => lm.InternalValue, lm => lm.ExternalValue, mapping, sourceValue, preferrableValue);
                 default:
                     throw new ArgumentOutOfRangeException(targetOrigin.ToString(), targetOrigin, null);
