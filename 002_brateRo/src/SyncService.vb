@@ -1,6 +1,5 @@
 Imports System.ServiceProcess
 Imports System.Threading
-Imports System.Web.Util
 Imports brateRo.Common.Interfaces
 Imports brateRo.Common.Interfaces.Data
 Imports brateRo.Common.Sharp.Extensions
@@ -34,26 +33,14 @@ Public Class SyncService
     End Sub
 
     Protected Overrides Sub OnStart(args As String())
-        m_container = CreateContainer()
+        m_container = New Container()
+        m_container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
+        Bootstrapper.Bootstrapper.InitService(m_container, True)
         m_container.GetInstance(Of IStatistics)().EnableCounters(True)
 
         m_worker = New Thread(AddressOf RunSchedule) With {.IsBackground = True}
         m_worker.Start()
     End Sub
-
-    ''' <summary>
-    ''' The service's container. The encoder is set first: on Mono the first use of HttpUtility (009
-    ''' decodes what it reads with it) otherwise puts the web configuration in the place of the
-    ''' service's .config for the rest of the process, so no connection strings and no PsWsSoap
-    ''' binding are found from then on.
-    ''' </summary>
-    Public Shared Function CreateContainer() As Container
-        HttpEncoder.Current = New HttpEncoder()
-        Dim container As New Container()
-        container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
-        Bootstrapper.Bootstrapper.InitService(container, True)
-        Return container
-    End Function
 
     ''' <summary>
     ''' A plain stop does not wait for the pass that is running.

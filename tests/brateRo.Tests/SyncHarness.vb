@@ -3,10 +3,11 @@ Imports brateRo.Common.Data
 Imports brateRo.ZALNETIA.My.Resources
 Imports SimpleInjector
 Imports SimpleInjector.Lifestyles
+Imports System.Web.Util
 
 ''' <summary>
-''' The service's container (SyncService.CreateContainer) (SettingsDB.sdf and LogDB.sdf beside the
-''' tests), a profile in it pointing at the two stand-ins, and passes run the way SyncService runs
+''' The service's container as SyncService.OnStart builds it (SettingsDB.sdf and LogDB.sdf beside
+''' the tests), a profile in it pointing at the two stand-ins, and passes run the way SyncService runs
 ''' them: one SyncRunner in its own scope. The profile and its log rows are removed at the end.
 ''' </summary>
 Public NotInheritable Class SyncHarness
@@ -19,7 +20,14 @@ Public NotInheritable Class SyncHarness
     Public ReadOnly Property Posted As New List(Of String)
 
     Public Sub New(standIns As StandIns, direction As String)
-        Container = SyncService.CreateContainer()
+        ' In the test runner's application domain on Mono, the first use of HttpUtility (009 decodes
+        ' what it reads with it) puts the web configuration in the place of the tests' .config, so the
+        ' next container or ZALNETIA client would find no connection strings and no PsWsSoap binding;
+        ' with an encoder set first it does not. The service, under mono-service, does not need this.
+        HttpEncoder.Current = New HttpEncoder()
+        Container = New Container()
+        Container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
+        Bootstrapper.Bootstrapper.InitService(Container, True)
         Settings = Container.GetInstance(Of ISettingsAccess)()
 
         AppId = Settings.AddSyncApplicationItem(New SyncApplications With {.Name = "Profile " & Guid.NewGuid().ToString("N"), .Description = "Sync test", .IsActive = "Y"}).SyncApplicationId

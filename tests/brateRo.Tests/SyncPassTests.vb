@@ -47,9 +47,10 @@ Public Class SyncPassTests
             Assert.DoesNotContain(logs, Function(l) l.Status = "Failure")
             Assert.Equal(2, logs.Where(Function(l) l.SyncAction = "Add" AndAlso l.Status = "Success").Count())
             Assert.Contains(logs, Function(l) l.SyncAction = "End sync")
-            Assert.NotNull(harness.Setting(ProfileSyncSettings.DateOfLastBeginSync))
+            Assert.NotEmpty(harness.Setting(ProfileSyncSettings.DateOfLastBeginSync))
         End Using
     End Sub
+
     ''' <summary>
     ''' Bug A made in ZALNETIA and issue B made in JIRA, then the first pass; gives both ids of both.
     ''' </summary>
