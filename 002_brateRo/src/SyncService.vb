@@ -66,20 +66,28 @@ Public Class SyncService
             If Not IsSyncDisabled(serviceSettings, intervalStart) Then
                 SyncActiveProfiles()
             End If
-            Dim nextStart As DateTime = intervalStart.AddMinutes(Integer.Parse(serviceSettings.Interval))
-            Dim waitTime As TimeSpan = nextStart - DateTime.Now
-            If waitTime < TimeSpan.Zero Then waitTime = TimeSpan.Zero
-            If m_endRequested.WaitOne(waitTime) Then Exit Do
+            If m_endRequested.WaitOne(TimeToNextInterval(serviceSettings, intervalStart, DateTime.Now)) Then Exit Do
         Loop
     End Sub
 
     ''' <summary>
-    ''' True when the time of day falls in one of the disabled periods; a period that runs past
-    ''' midnight is split there first.
+    ''' The wait from now to the start of the next interval, counted from the start of this one; no
+    ''' wait when the pass took longer than the interval.
+    ''' </summary>
+    Public Shared Function TimeToNextInterval(serviceSettings As IServiceSettingsInfo, intervalStart As DateTime, now As DateTime) As TimeSpan
+        Dim waitTime As TimeSpan = intervalStart.AddMinutes(Integer.Parse(serviceSettings.Interval)) - now
+        If waitTime < TimeSpan.Zero Then waitTime = TimeSpan.Zero
+        Return waitTime
+    End Function
+
+    ''' <summary>
+    ''' True when the minute of the day falls in one of the disabled periods (given to the minute,
+    ''' both ends included); a period that runs past midnight is split there first.
     ''' </summary>
     Public Shared Function IsSyncDisabled(serviceSettings As IServiceSettingsInfo, time As DateTime) As Boolean
         serviceSettings.SplitByNoon()
-        Return serviceSettings.Times.Any(Function(period) period.PeriodStartTime.TimeOfDay <= time.TimeOfDay AndAlso time.TimeOfDay <= period.PeriodEndTime.TimeOfDay)
+        Dim minute As New TimeSpan(time.Hour, time.Minute, 0)
+        Return serviceSettings.Times.Any(Function(period) period.PeriodStartTime.TimeOfDay <= minute AndAlso minute <= period.PeriodEndTime.TimeOfDay)
     End Function
 
     ''' <summary>
