@@ -3,7 +3,6 @@ Imports brateRo.Common.Data
 Imports brateRo.ZALNETIA.My.Resources
 Imports SimpleInjector
 Imports SimpleInjector.Lifestyles
-Imports System.Web.Util
 
 ''' <summary>
 ''' The service's container as SyncService.OnStart builds it (SettingsDB.sdf and LogDB.sdf beside
@@ -20,11 +19,6 @@ Public NotInheritable Class SyncHarness
     Public ReadOnly Property Posted As New List(Of String)
 
     Public Sub New(standIns As StandIns, direction As String)
-        ' In the test runner's application domain on Mono, the first use of HttpUtility (009 decodes
-        ' what it reads with it) puts the web configuration in the place of the tests' .config, so the
-        ' next container or ZALNETIA client would find no connection strings and no PsWsSoap binding;
-        ' with an encoder set first it does not. The service, under mono-service, does not need this.
-        HttpEncoder.Current = New HttpEncoder()
         Container = New Container()
         Container.Options.DefaultScopedLifestyle = New ThreadScopedLifestyle()
         Bootstrapper.Bootstrapper.InitService(Container, True)
