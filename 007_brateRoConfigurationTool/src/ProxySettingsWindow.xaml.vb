@@ -35,14 +35,7 @@ Public Class ProxySettingsWindow
     ''' </summary>
     Public Sub SetupSettings(proxySettings As IProxySettings)
         _proxySettings = proxySettings
-        Select Case _proxySettings.ProxyMode
-            Case ProxyMode.NoProxy
-                NoProxyRadio.IsChecked = True
-            Case ProxyMode.SystemProxy
-                SystemProxyRadio.IsChecked = True
-            Case ProxyMode.ProxySettings
-                CustomProxyRadio.IsChecked = True
-        End Select
+        CheckModeRadio(_proxySettings.ProxyMode)
 
         ' Each control binds to its own copy of a value. Edits reach only these copies, never
         ' _proxySettings, so GlobalOkPressed reads the controls directly.
@@ -62,14 +55,7 @@ Public Class ProxySettingsWindow
         Dim profileSetting = Function(code As String) profile.SyncSettings.FirstOrDefault(Function(x) x.AccessLevel = _system And x.SettingCode = code)
         Dim mode As Integer
         Integer.TryParse(profileSetting(ProfileSyncSettings.ProxyMode).SettingValue, mode)
-        Select Case mode
-            Case ProxyMode.NoProxy
-                NoProxyRadio.IsChecked = True
-            Case ProxyMode.SystemProxy
-                SystemProxyRadio.IsChecked = True
-            Case ProxyMode.ProxySettings
-                CustomProxyRadio.IsChecked = True
-        End Select
+        CheckModeRadio(mode)
 
         ProxyAddressTextBox.DataContext = profileSetting(ProfileSyncSettings.ProxyAddress)
         UseAuthCheckbox.DataContext = profileSetting(ProfileSyncSettings.ProxyUseAuth)
@@ -78,6 +64,17 @@ Public Class ProxySettingsWindow
         BypassLocalCheckBox.Visibility = Visibility.Collapsed
         _profile = profile
         _settingsAccess = settingsAccess
+    End Sub
+
+    Private Sub CheckModeRadio(mode As Integer)
+        Select Case mode
+            Case ProxyMode.NoProxy
+                NoProxyRadio.IsChecked = True
+            Case ProxyMode.SystemProxy
+                SystemProxyRadio.IsChecked = True
+            Case ProxyMode.ProxySettings
+                CustomProxyRadio.IsChecked = True
+        End Select
     End Sub
 
     ''' <summary>
