@@ -1,5 +1,5 @@
-// Stand-in for a JIRA server's REST API (rest/api/2/) as brateRo's RestJiraSyncManager uses it
-// (see shared/contracts.md, JIRA part). It listens on http://127.0.0.1:<port>/ and keeps its data in
+// Stand-in for a JIRA server's REST API (rest/api/2/) as brateRo's RestJiraSyncManager uses it.
+// It listens on http://127.0.0.1:<port>/ and keeps its data in
 // memory. Project, issue type, fields, users, priorities, resolutions, statuses and transitions
 // come from a JSON file (JiraServer.json beside the program, or the second argument).
 // Start: mono JiraServer.exe <port> [config.json]
