@@ -9,8 +9,9 @@ Imports SimpleInjector.Lifestyles
 ''' <summary>
 ''' The background service. At the start of each interval (Settings.xml "interval", in minutes), and
 ''' outside the periods in which Settings.xml disables synchronisation, it rereads the profiles and
-''' runs one sync pass for each active one, each in its own scope. Custom command 128 (EndSync) lets
-''' the current profile finish and then stops the service.
+''' runs one sync pass for each active one, each in its own scope, and then trims SyncLogs to the
+''' profile's CutOffSyncLogsAfterThisNumberOfRecords. Custom command 128 (EndSync) lets the current
+''' profile finish and then stops the service.
 ''' </summary>
 Public Class SyncService
     Inherits ServiceBase
@@ -104,11 +105,24 @@ Public Class SyncService
                     Dim runner As SyncRunner = m_container.GetInstance(Of SyncRunner)()
                     runner.Application = profile
                     runner.Sync(AddressOf PostMessage)
+                    TrimSyncLogs(m_container.GetInstance(Of IApplicationSettingsManager)(), m_container.GetInstance(Of ILogAccess)())
                 End Using
             Catch ex As Exception
                 PostMessage(String.Format("{0}: {1}", profile.Name, ex.Message))
             End Try
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the newest rows of SyncLogs up to the profile's CutOffSyncLogsAfterThisNumberOfRecords; a
+    ''' blank or non-numeric value keeps them all.
+    ''' </summary>
+    Private Shared Sub TrimSyncLogs(settingsManager As IApplicationSettingsManager, logAccess As ILogAccess)
+        Dim keepCount As Integer
+        If Integer.TryParse(settingsManager.GetSettingValue(Constants.ProfileSyncSettings.CutOffSyncLogsAfterThisNumberOfRecords), keepCount) AndAlso keepCount > 0 Then
+            Dim recordsCount As Integer = logAccess.GetRecordsCount()
+            If recordsCount > keepCount Then logAccess.DeleteFromStart(recordsCount - keepCount)
+        End If
     End Sub
 
     Private Sub PostMessage(message As String)

@@ -120,6 +120,8 @@ Public NotInheritable Class SyncHarness
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A service's container may have written the profile's settings since this context read them.
+        Settings.RereadDatabase()
         Settings.DeleteSyncKeys(AppId)
         Settings.DeleteLookupMapping(AppId)
         Settings.DeleteMapping(AppId)
