@@ -1285,10 +1285,16 @@ namespace brateRo.JIRA.Rest
             request.AddJsonBody(issue);
 
             IRestResponse<ResponseDTO.Issue> restResponse = _restClient.Execute<ResponseDTO.Issue>(request);
-            // Only 400 is turned into an error carrying the response body.
+            // 400 is turned into an error carrying the response body. Other failures go through
+            // the general error handler.
             if (restResponse.StatusCode == HttpStatusCode.BadRequest)
             {
                 throw new Exception(string.Format("Failed to create an item in JIRA.{0}", restResponse.Content));
+            }
+
+            if (restResponse.StatusCode != HttpStatusCode.Created && restResponse.StatusCode != HttpStatusCode.OK)
+            {
+                restResponse.HandleRestGeneralError("Error while creating an item in JIRA.", _deserializer);
             }
 
             return restResponse.Data.Id;
@@ -1685,10 +1691,15 @@ namespace brateRo.JIRA.Rest
             // status change has already been applied.
             var restResponse = _restClient.Execute(request);
 
-            // Only 400 is reported. Other non-success codes from the edit are not checked here.
+            // Any status other than 200 or 204 is reported as a failed edit.
             if (restResponse.StatusCode == HttpStatusCode.BadRequest)
             {
                 throw new Exception(string.Format("Unable to update the issue with id '{0}':{1}.", idItem, restResponse.Content));
+            }
+
+            if (restResponse.StatusCode != HttpStatusCode.NoContent && restResponse.StatusCode != HttpStatusCode.OK)
+            {
+                throw new Exception(string.Format("Unable to update the issue with id '{0}' (status {1}):{2}.", idItem, restResponse.StatusCode, restResponse.Content));
             }
         }
 
@@ -1826,7 +1837,7 @@ namespace brateRo.JIRA.Rest
             {
                 // Get the arc, when the start state has the less mark in the wMarks
                 var arcWithMinMark = JiraWorkflowNodes
-                    .First(arc => arc.EndStatusId == current && wMarks[arc.StartStatusId] == wMarks[current] - 1);
+                    .First(arc => arc.EndStatusId == current && wMarks.ContainsKey(arc.StartStatusId) && wMarks[arc.StartStatusId] == wMarks[current] - 1);
                 // If newStatus equals existingStatus this loop never runs, but UpdateStatus
                 // already skips that case. First() throws if newStatus was never marked, which the
                 // early return above prevents.
