@@ -1739,8 +1739,8 @@ namespace brateRo.JIRA.Rest
 
                     var restResponse = _restClient.Execute(request);
 
-                    // Only 400 and 404 are turned into exceptions. Other failure codes are ignored
-                    // and the next transition is still attempted.
+                    // 400 and 404 get their own messages. Any other status but 204 is reported as a
+                    // failed transition, and the later transitions are not attempted.
                     if (restResponse.StatusCode == HttpStatusCode.BadRequest)
                     {
                         throw new Exception("Unable to performs transition. The transition was not specified.");
@@ -1748,6 +1748,11 @@ namespace brateRo.JIRA.Rest
                     if (restResponse.StatusCode == HttpStatusCode.NotFound)
                     {
                         throw new Exception(string.Format("The issue does not exist, or the user does not have permission to view it. The issue id: '{0}'.", jiraKey));
+                    }
+
+                    if (restResponse.StatusCode != HttpStatusCode.NoContent)
+                    {
+                        restResponse.HandleRestGeneralError("Unable to perform transition.", _deserializer);
                     }
 
                 }
