@@ -70,6 +70,7 @@ namespace brateRo.JIRA.Rest.Tests
             settings.SaveWorkflowNodes(appId, new[]
             {
                 new JiraWorkflowNodes { SyncApplicationId = appId, StartNodeId = "1", ArcId = "4", ArcName = "Start Progress", EndNodeId = "3", StartStatusId = "1", EndStatusId = "3" },
+                new JiraWorkflowNodes { SyncApplicationId = appId, StartNodeId = "1", ArcId = "5", ArcName = "Resolve Issue", EndNodeId = "5", StartStatusId = "1", EndStatusId = "5" },
                 new JiraWorkflowNodes { SyncApplicationId = appId, StartNodeId = "3", ArcId = "5", ArcName = "Resolve Issue", EndNodeId = "5", StartStatusId = "3", EndStatusId = "5" }
             });
             return appId;
@@ -178,6 +179,36 @@ namespace brateRo.JIRA.Rest.Tests
                 Assert.Contains(history, h => h.FieldName == "priority" && h.OldValue == "Medium" && h.NewValue == "High");
                 Assert.Contains(history, h => h.FieldName == "status" && h.OldValue == "Open" && h.NewValue == "In Progress");
                 Assert.DoesNotContain(history, h => h.FieldName == "description");
+            }
+        }
+
+        [Fact]
+        public void AnIssueInProgressIsResolved()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var id = jira.AddItem(Issue(jira, "Login fails"));
+                jira.UpdateItem(Issue(jira, "Login fails", "status", "3"), id);
+
+                // Open, which no arc leads to, also has an arc to Resolved.
+                jira.UpdateItem(Issue(jira, "Login fails", "status", "5", "resolution", "1"), id);
+
+                Assert.Contains(jira.GetItemHistory(id), h => h.FieldName == "status" && h.OldValue == "In Progress" && h.NewValue == "Resolved");
+            }
+        }
+
+        [Fact]
+        public void AnUpdateThatJiraRefusesFails()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var id = jira.AddItem(Issue(jira, "Duplicate"));
+                jira.DeleteItem(id);
+
+                // JIRA answers the edit of an issue it no longer holds with 404.
+                Assert.Throws<Exception>(() => jira.UpdateItem(Issue(jira, "Duplicate, edited"), id));
             }
         }
 
