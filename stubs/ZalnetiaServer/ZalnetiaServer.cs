@@ -1,7 +1,7 @@
 // Stand-in for the ZALNETIA test-management server's SOAP 1.1 web service, for runs and tests on
 // this machine: `mono ZalnetiaServer.exe <port> [config.xml]` listens on http://127.0.0.1:<port>/.
-// It answers only the operations NewSpSyncManager (009) calls, reading requests and writing replies
-// with 009's own psWS types through XmlSerializer, as the WCF client (XmlSerializerFormat) does.
+// It answers only the operations NewSpSyncManager (brateRo.ZALNETIA) calls, reading requests and writing replies
+// with brateRo.ZALNETIA's own psWS types through XmlSerializer, as the WCF client (XmlSerializerFormat) does.
 // Items, notes, attachments, audits and preferences live in memory; users, entity metadata, bug
 // statuses, locks and the accepted AppCode/PassCode come from the config file (ZalnetiaServer.xml).
 using System;
@@ -373,7 +373,7 @@ namespace ZalnetiaServer
     }
 
     /// <summary>
-    /// Evaluates the condition XML the client sends (009 Common.vb's Condition serialised, or the
+    /// Evaluates the condition XML the client sends (brateRo.ZALNETIA Common.vb's Condition serialised, or the
     /// XMLCondition* templates) against one item.
     /// </summary>
     public static class Conditions

@@ -6,7 +6,7 @@ Imports SettingsAccessLevel = brateRo.Common.Interfaces.Constants.SettingsAccess
 
 ''' <summary>
 ''' Export of a profile to XML and its import into another settings database: a copy of the empty one,
-''' opened by 004's own classes (the container holds only one).
+''' opened by brateRo.Common's own classes (the container holds only one).
 ''' </summary>
 Public Class ProfileExportTests
 
