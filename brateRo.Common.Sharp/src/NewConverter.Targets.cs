@@ -10,7 +10,7 @@ namespace brateRo.Common.Sharp
     public partial class NewConverter
     {
         // A JIRA issue becomes a ZALNETIA item.
-        private ISyncObject ConvertToJiraObject(ISyncObject sourceObject, ISyncObject preferrableObject)
+        private ISyncObject ConvertFromJiraObject(ISyncObject sourceObject, ISyncObject preferrableObject)
         {
             return ParameterizedConvert(sourceObject, preferrableObject, _zalnetiaSyncManager.GetEmptySyncObject,
                                         _mappingManager.GetMappingsForTargetOrigin, m => m.InternalName,
@@ -18,7 +18,7 @@ namespace brateRo.Common.Sharp
         }
 
         // A ZALNETIA item becomes a JIRA issue.
-        private ISyncObject ConvertToZALNETIAObject(ISyncObject sourceObject, ISyncObject preferrableObject)
+        private ISyncObject ConvertFromZALNETIAObject(ISyncObject sourceObject, ISyncObject preferrableObject)
         {
             return ParameterizedConvert(sourceObject, preferrableObject, _jiraSyncManager.GetEmptySyncObject,
                                         _mappingManager.GetMappingsForTargetOrigin, m => m.ExternalName,
@@ -26,7 +26,7 @@ namespace brateRo.Common.Sharp
         }
 
         // A JIRA comment becomes a ZALNETIA note.
-        private ISyncObject ConvertChildItemToJira(ISyncObject sourceObject)
+        private ISyncObject ConvertChildItemFromJira(ISyncObject sourceObject)
         {
             return ParameterizedConvert(sourceObject, null, _zalnetiaSyncManager.GetEmptySyncObject,
                                         _mappingManager.GetChildItemMappingsForTargetOrigin, m => m.InternalName,
@@ -34,7 +34,7 @@ namespace brateRo.Common.Sharp
         }
 
         // A ZALNETIA note becomes a JIRA comment.
-        private ISyncObject ConvertChildItemToZALNETIA(ISyncObject sourceObject)
+        private ISyncObject ConvertChildItemFromZALNETIA(ISyncObject sourceObject)
         {
             return ParameterizedConvert(sourceObject, null, _jiraSyncManager.GetEmptySyncObject,
                                         _mappingManager.GetChildItemMappingsForTargetOrigin, m => m.ExternalName,

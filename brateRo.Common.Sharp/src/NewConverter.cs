@@ -34,9 +34,9 @@ namespace brateRo.Common.Sharp
             switch (sourceObject.Origin)
             {
                 case SyncObjectOrigin.Jira:
-                    return ConvertToJiraObject(sourceObject, preferrableObject);
+                    return ConvertFromJiraObject(sourceObject, preferrableObject);
                 case SyncObjectOrigin.ZALNETIA:
-                    return ConvertToZALNETIAObject(sourceObject, preferrableObject);
+                    return ConvertFromZALNETIAObject(sourceObject, preferrableObject);
                 default:
                     throw new ArgumentException("Source object origin is not known.");
             }
@@ -117,9 +117,9 @@ namespace brateRo.Common.Sharp
             switch (sourceObject.Origin)
             {
                 case SyncObjectOrigin.Jira:
-                    return ConvertChildItemToJira(sourceObject);
+                    return ConvertChildItemFromJira(sourceObject);
                 case SyncObjectOrigin.ZALNETIA:
-                    return ConvertChildItemToZALNETIA(sourceObject);
+                    return ConvertChildItemFromZALNETIA(sourceObject);
                 default:
                     throw new ArgumentOutOfRangeException(sourceObject.Origin.ToString(), sourceObject.Origin, null);
             }
