@@ -50,8 +50,8 @@ namespace brateRo.Statistics
         {
             // CodeBase is a file URI with escaped characters, such as %20 for spaces, so it is
             // unescaped before taking the directory.
-            string unescapeDataString = Uri.UnescapeDataString(new Uri(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).AbsolutePath);
-            string unmanagedCodeDirectory = System.IO.Path.GetDirectoryName(unescapeDataString);
+            string assemblyFilePath = Uri.UnescapeDataString(new Uri(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).AbsolutePath);
+            string unmanagedCodeDirectory = System.IO.Path.GetDirectoryName(assemblyFilePath);
             UnmanagedMethods.SetDllDirectory(unmanagedCodeDirectory);   
         }
 
@@ -62,8 +62,8 @@ namespace brateRo.Statistics
         public Statistics(string targetUrl, string productId, StatisticsInitData initData)
         {
             // Assigning path to unmanaged code directory
-            string unescapeDataString = Uri.UnescapeDataString(new Uri(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).AbsolutePath);
-            string unmanagedCodeDirectory = System.IO.Path.GetDirectoryName(unescapeDataString);
+            string assemblyFilePath = Uri.UnescapeDataString(new Uri(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).AbsolutePath);
+            string unmanagedCodeDirectory = System.IO.Path.GetDirectoryName(assemblyFilePath);
             UnmanagedMethods.SetDllDirectory(unmanagedCodeDirectory);
 
             // Its result is kept only in LastActionHResult, and the six counters that follow
