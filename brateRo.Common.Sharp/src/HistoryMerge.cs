@@ -93,10 +93,10 @@ namespace brateRo.Common.Sharp
             switch (syncObj.Origin)
             {
                 case SyncObjectOrigin.Internal:
-                    return ((ISyncManager)_zalnetiaSyncManager).GetItemHistory(syncObj.SyncObjectId);
+                    return _zalnetiaSyncManager.GetItemHistory(syncObj.SyncObjectId);
 
                 case SyncObjectOrigin.External:
-                    return ((ISyncManager)_jiraSyncManager).GetItemHistory(syncObj.SyncObjectId);
+                    return _jiraSyncManager.GetItemHistory(syncObj.SyncObjectId);
 
                 default:
                     // Any origin other than internal or external throws.

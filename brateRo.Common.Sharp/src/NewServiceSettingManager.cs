@@ -138,12 +138,11 @@ namespace brateRo.Common.Sharp
         /// </summary>
         private IPeriod GetPeriodFromXelement(XElement element)
         {
-            var period = new Period
+            return new Period
             {
                 StartTime = element.Attribute("start").Value,
                 EndTime = element.Attribute("end").Value
             };
-            return period;
         }
 
         /// <summary>
@@ -263,14 +262,13 @@ namespace brateRo.Common.Sharp
         {
             // The start is taken from the earlier period; the later end of the two is kept, so a
             // period lying inside the other does not shorten it.
-            var res = new Period
+            return new Period
             {
                 StartTime = period1.StartTime, // start time is on left
                 EndTime = period1.PeriodEndTime.CompareTo(period2.PeriodEndTime) > 0
                               ? period1.EndTime
                               : period2.EndTime,
             };
-            return res;
         }
 
         private bool IntersecPeriods(IPeriod period1, IPeriod period2)

@@ -606,7 +606,7 @@ namespace brateRo.JIRA.Rest
                 restResponse.HandleRestGeneralError("Error while receiving priorities.", _deserializer);
             }
 
-            return restResponse.Data.ToDictionary(x => x.Id.ToString(), x => x.Name);
+            return restResponse.Data.ToDictionary(x => x.Id, x => x.Name);
         }
 
         public Dictionary<string, string> GetResolutions()
@@ -618,7 +618,7 @@ namespace brateRo.JIRA.Rest
             {
                 restResponse.HandleRestGeneralError("Error while receiving resolutions.", _deserializer);
             }
-            return restResponse.Data.ToDictionary(x => x.Id.ToString(), x => x.Name);
+            return restResponse.Data.ToDictionary(x => x.Id, x => x.Name);
         }
 
         public Dictionary<string, string> GetStatuses()
@@ -630,7 +630,7 @@ namespace brateRo.JIRA.Rest
             {
                 restResponse.HandleRestGeneralError("Error while receiving statuses.", _deserializer);
             }
-            return restResponse.Data.ToDictionary(x => x.Id.ToString(), x => x.Name);
+            return restResponse.Data.ToDictionary(x => x.Id, x => x.Name);
         }
 
         public void DeleteItem(string itemId)
@@ -675,8 +675,7 @@ namespace brateRo.JIRA.Rest
                 // DateTimeOffset.
                 if (name.ToLower() == _dateUpdatedFieldName.ToLower() || name.ToLower() == "created")
                 {
-                    var date = (DateTimeOffset)value;
-                    value = ConvertChildItemDateToInnerFormat(date);
+                    value = ConvertChildItemDateToInnerFormat((DateTimeOffset)value);
                 }
 
                 if (value is User)
@@ -696,9 +695,9 @@ namespace brateRo.JIRA.Rest
         {
             switch (childType)
             {
-                case 0: // note
+                case ChildKeyType.Note:
                     return GetComment(itemId, parentEntityId);
-                case 1: // attachment
+                case ChildKeyType.Attachment:
                     return GetAttachment(itemId);
                 default:
                     throw new RestException("Unknown child type");
@@ -758,9 +757,9 @@ namespace brateRo.JIRA.Rest
         {
             switch (childType)
             {
-                case 0: // note
+                case ChildKeyType.Note:
                     return UpdateComment(sourceItem, recieverItemId, parentEntityId);
-                case 1: // attachment
+                case ChildKeyType.Attachment:
                     throw new NotSupportedException("Update is not supported for attachments");
                 default:
                     throw new ArgumentException("Unknown child type");
@@ -794,9 +793,9 @@ namespace brateRo.JIRA.Rest
         {
             switch (childType)
             {
-                case 0: // note
+                case ChildKeyType.Note:
                     return AddComment(parentItem, childItem);
-                case 1: // attachment
+                case ChildKeyType.Attachment:
                     throw new NotSupportedException("Adding attachments as child items is not supported");
                 default:
                     throw new ArgumentException("Unknown child type");
@@ -834,10 +833,10 @@ namespace brateRo.JIRA.Rest
         {
             switch (childType)
             {
-                case 0: // note
+                case ChildKeyType.Note:
                     DeleteComment(item, childItem);
                     break;
-                case 1: // attachment
+                case ChildKeyType.Attachment:
                     DeleteAttachment(childItem.SyncObjectId);
                     break;
                 default:
@@ -895,9 +894,9 @@ namespace brateRo.JIRA.Rest
         {
             switch (childType)
             {
-                case 0: // note
+                case ChildKeyType.Note:
                     return GetComments(item.SyncObjectId);
-                case 1: // attachment
+                case ChildKeyType.Attachment:
                     return GetAttachments(item.SyncObjectId);
                 default:
                     throw new ArgumentException("Unknown child type");
@@ -975,8 +974,7 @@ namespace brateRo.JIRA.Rest
             var duplicatedFields = cfList.Where(df => sysFields.Any(sys => sys.Name == df.Name));
 
             // ToDictionary throws when two system fields share a display name.
-            var result = new SortedDictionary<string, string>(sysFields.Concat(cfList).Where(x => duplicatedFields.All(df => df.Id != x.Id)).ToDictionary(item => item.Name, item => item.Id.ToLower()));
-            return result;
+            return new SortedDictionary<string, string>(sysFields.Concat(cfList).Where(x => duplicatedFields.All(df => df.Id != x.Id)).ToDictionary(item => item.Name, item => item.Id.ToLower()));
         }
 
         public ISyncObject GetItem(string itemId)
@@ -1485,9 +1483,7 @@ namespace brateRo.JIRA.Rest
         /// </summary>
         private string GetReadableFieldName(string jiraFieldName)
         {
-            var jiraReadableFieldName =
-                GetNameFieldsForMapping().Where(kvp => kvp.Value == jiraFieldName).Select(kvp => kvp.Key).First();
-            return jiraReadableFieldName;
+            return GetNameFieldsForMapping().Where(kvp => kvp.Value == jiraFieldName).Select(kvp => kvp.Key).First();
         }
 
         /// <summary>
@@ -1499,8 +1495,7 @@ namespace brateRo.JIRA.Rest
             if (string.IsNullOrWhiteSpace(htmlText))
                 return htmlText;
             var strippedValue = Regex.Replace(htmlText, "<[^>]+>|&nbsp;", "").Trim();
-            var resultValue = Regex.Replace(strippedValue, @"\s{2,}", " ");
-            return resultValue;
+            return Regex.Replace(strippedValue, @"\s{2,}", " ");
         }
 
         /// <summary>

@@ -43,8 +43,7 @@ namespace brateRo.JIRA.Rest.ResponseDTO
             {
                 if (Fields == null) return null;
                 if (!Fields.ContainsKey("attachment")) return null;
-                var attachments = Fields["attachment"] as List<Attachment>;
-                return attachments;
+                return Fields["attachment"] as List<Attachment>;
             }
         }
         //Quick Access to Comments
