@@ -423,12 +423,12 @@ namespace JiraServer
                 if (split < 0) continue;
                 var headers = part.Substring(0, split);
                 var name = Regex.Match(headers, "name=\"([^\"]*)\"");
-                var fileName = Regex.Match(headers, "filename=\"([^\"]*)\"");
-                if (name.Groups[1].Value != "file" || !fileName.Success) continue;
+                var fileNameMatch = Regex.Match(headers, "filename=\"([^\"]*)\"");
+                if (name.Groups[1].Value != "file" || !fileNameMatch.Success) continue;
                 var bytes = Encoding.GetEncoding("ISO-8859-1").GetBytes(part.Substring(split + 4, part.Length - split - 4 - (part.EndsWith("\r\n") ? 2 : 0)));
                 var type = Regex.Match(headers, @"Content-Type:\s*(\S+)", RegexOptions.IgnoreCase);
                 var id = (nextChildId++).ToString(Inv);
-                var filename = Encoding.UTF8.GetString(Encoding.GetEncoding("ISO-8859-1").GetBytes(fileName.Groups[1].Value));
+                var filename = Encoding.UTF8.GetString(Encoding.GetEncoding("ISO-8859-1").GetBytes(fileNameMatch.Groups[1].Value));
                 Files[id] = bytes;
                 added.Add(D("self", Base + "/rest/api/2/attachment/" + id, "id", id, "filename", filename, "author", UserJson(user), "created", Fmt(Now()), "size", bytes.Length,
                     "mimeType", type.Success ? type.Groups[1].Value : "application/octet-stream",

@@ -222,14 +222,14 @@ namespace brateRo.JIRA.Rest.Tests
 
                 var note = jira.GetEmptySyncObject(null);
                 note.SetFieldValue("Body", "<b>Looks</b> fixed");
-                var comment = jira.AddChildItem(issue, note, 0);
-                Assert.Equal("Looks fixed", jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
+                var comment = jira.AddChildItem(issue, note, ChildKeyType.Note);
+                Assert.Equal("Looks fixed", jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, ChildKeyType.Note).GetFieldValue("Body"));
                 note.SetFieldValue("Body", "Fixed for good");
-                Assert.Equal("Fixed for good", jira.UpdateChildItem(note, comment.SyncObjectId, issue.SyncObjectId, 0).GetFieldValue("Body"));
-                Assert.Equal("admin", Assert.Single(jira.GetChildItemsForItem(issue, 0)).GetFieldValue("UpdateAuthor"));
+                Assert.Equal("Fixed for good", jira.UpdateChildItem(note, comment.SyncObjectId, issue.SyncObjectId, ChildKeyType.Note).GetFieldValue("Body"));
+                Assert.Equal("admin", Assert.Single(jira.GetChildItemsForItem(issue, ChildKeyType.Note)).GetFieldValue("UpdateAuthor"));
 
-                jira.DeleteChildItem(issue, comment, 0);
-                Assert.Null(jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, 0));
+                jira.DeleteChildItem(issue, comment, ChildKeyType.Note);
+                Assert.Null(jira.GetChildItem(comment.SyncObjectId, issue.SyncObjectId, ChildKeyType.Note));
             }
         }
 
@@ -243,12 +243,12 @@ namespace brateRo.JIRA.Rest.Tests
 
                 var bytes = Encoding.UTF8.GetBytes("line 1\r\n\r\nline 3");
                 var attachment = jira.AddAttachmentToItem(bytes, "log.txt", issue);
-                Assert.Equal("log.txt", jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1).GetFieldValue("filename"));
-                Assert.Equal(bytes.Length.ToString(), Assert.Single(jira.GetChildItemsForItem(issue, 1)).GetFieldValue("size"));
+                Assert.Equal("log.txt", jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, ChildKeyType.Attachment).GetFieldValue("filename"));
+                Assert.Equal(bytes.Length.ToString(), Assert.Single(jira.GetChildItemsForItem(issue, ChildKeyType.Attachment)).GetFieldValue("size"));
                 Assert.Equal(bytes, jira.GetAttachmentData(attachment));
 
-                jira.DeleteChildItem(issue, attachment, 1);
-                Assert.Null(jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, 1));
+                jira.DeleteChildItem(issue, attachment, ChildKeyType.Attachment);
+                Assert.Null(jira.GetChildItem(attachment.SyncObjectId, issue.SyncObjectId, ChildKeyType.Attachment));
             }
         }
 

@@ -58,7 +58,7 @@ Public Class ServiceTests
             inactive.Settings.UpdateSyncApplicationItem(profile)
 
             Assert.True(RunFirstPass(active).Stopped)
-            Assert.Single(active.Keys(-1))
+            Assert.Single(active.Keys(ChildKeyType.NotAChild))
             Assert.Empty(inactive.Logs())
         End Using
     End Sub

@@ -102,9 +102,9 @@ Public NotInheritable Class SyncHarness
         Dim access As ISyncKeysAccess = Container.GetInstance(Of ISyncKeysAccess)()
         Settings.RereadDatabase()
         Select Case childType
-            Case 0
+            Case ChildKeyType.Note
                 Return access.GetNotesSyncKeys(AppId).ToList()
-            Case 1
+            Case ChildKeyType.Attachment
                 Return access.GetAttachmentsSyncKeys(AppId).ToList()
         End Select
         Return access.GetSyncKeys(AppId).ToList()

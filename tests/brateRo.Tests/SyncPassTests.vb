@@ -36,7 +36,7 @@ Public Class SyncPassTests
             harness.RunPass()
 
             Assert.Empty(harness.Posted)
-            Dim keys = harness.Keys(-1)
+            Dim keys = harness.Keys(ChildKeyType.NotAChild)
             Assert.Equal(2, keys.Count)
             Dim jiraIssue = jira.GetItem(keys.Single(Function(k) k.InternalPKValue = bugId).ExternalPKValue)
             Assert.Equal({"Crash on save", "Steps to reproduce", "1"}, {jiraIssue.GetFieldValue("summary"), jiraIssue.GetFieldValue("description"), jiraIssue.GetFieldValue("priority")})
@@ -58,7 +58,7 @@ Public Class SyncPassTests
         Dim bugA As String = Bug(zalnetia, "Crash on save", "1-High")
         Dim issueB As String = Issue(jira, "Slow login", "2")
         harness.RunPass()
-        Dim keys = harness.Keys(-1)
+        Dim keys = harness.Keys(ChildKeyType.NotAChild)
         Return (bugA, keys.Single(Function(k) k.InternalPKValue = bugA).ExternalPKValue, keys.Single(Function(k) k.ExternalPKValue = issueB).InternalPKValue, issueB)
     End Function
 
@@ -108,7 +108,7 @@ Public Class SyncPassTests
 
             Assert.Empty(jira.GetExistingItemIdsFromList({ids.IssueA}))
             Assert.Empty(zalnetia.GetExistingItemIdsFromList({ids.BugB}))
-            Assert.Empty(harness.Keys(-1))
+            Assert.Empty(harness.Keys(ChildKeyType.NotAChild))
             Assert.Equal(2, harness.Logs().Where(Function(l) l.SyncAction = "Delete" AndAlso l.Status = "Success").Count())
         End Using
     End Sub
@@ -122,16 +122,16 @@ Public Class SyncPassTests
 
             Dim note = zalnetia.GetEmptySyncObject(Nothing)
             note.SetFieldValue("Description", "Seen on build 12")
-            zalnetia.AddChildItem(zalnetia.GetItem(ids.BugA), note, 0)
+            zalnetia.AddChildItem(zalnetia.GetItem(ids.BugA), note, ChildKeyType.Note)
             zalnetia.AddAttachmentToItem({1, 2, 3}, "crash.log", zalnetia.GetItem(ids.BugA))
             Dim comment = jira.GetEmptySyncObject(Nothing)
             comment.SetFieldValue("Body", "Only on Mondays")
-            jira.AddChildItem(jira.GetItem(ids.IssueB), comment, 0)
+            jira.AddChildItem(jira.GetItem(ids.IssueB), comment, ChildKeyType.Note)
             jira.AddAttachmentToItem({4, 5}, "login.har", jira.GetItem(ids.IssueB))
             harness.RunPass()
             Dim bugB = zalnetia.GetItem(ids.BugB)
-            Assert.Equal("Only on Mondays", Assert.Single(zalnetia.GetChildItemsForItem(bugB, 0)).GetFieldValue("Description"))
-            Dim fileB = Assert.Single(zalnetia.GetChildItemsForItem(bugB, 1))
+            Assert.Equal("Only on Mondays", Assert.Single(zalnetia.GetChildItemsForItem(bugB, ChildKeyType.Note)).GetFieldValue("Description"))
+            Dim fileB = Assert.Single(zalnetia.GetChildItemsForItem(bugB, ChildKeyType.Attachment))
             Assert.Equal("login.har", fileB.GetFieldValue("FileName"))
             Assert.Equal({CByte(4), CByte(5)}, zalnetia.GetAttachmentData(fileB))
 
@@ -140,12 +140,12 @@ Public Class SyncPassTests
             harness.SetDirection("ToExternal")
             harness.RunPass()
             Dim issueA = jira.GetItem(ids.IssueA)
-            Assert.Equal("Seen on build 12", Assert.Single(jira.GetChildItemsForItem(issueA, 0)).GetFieldValue("Body"))
-            Dim fileA = Assert.Single(jira.GetChildItemsForItem(issueA, 1))
+            Assert.Equal("Seen on build 12", Assert.Single(jira.GetChildItemsForItem(issueA, ChildKeyType.Note)).GetFieldValue("Body"))
+            Dim fileA = Assert.Single(jira.GetChildItemsForItem(issueA, ChildKeyType.Attachment))
             Assert.Equal("crash.log", fileA.GetFieldValue("filename"))
             Assert.Equal({CByte(1), CByte(2), CByte(3)}, jira.GetAttachmentData(fileA))
-            Assert.Equal(2, harness.Keys(0).Count)
-            Assert.Equal(2, harness.Keys(1).Count)
+            Assert.Equal(2, harness.Keys(ChildKeyType.Note).Count)
+            Assert.Equal(2, harness.Keys(ChildKeyType.Attachment).Count)
         End Using
     End Sub
 
