@@ -138,41 +138,41 @@ Public Class AddSyncWindow
         End Try
     End Sub
 
-    Private Sub AddSyncSettings(appId As Integer, settingsAccess As Constants.SettingsAccessLevel)
+    Private Sub AddSyncSettings(appId As Integer, level As Constants.SettingsAccessLevel)
         Dim appName As String = String.Empty
-        Dim settingValues As List(Of String) = Nothing
+        Dim settingNames As List(Of String) = Nothing
         Dim culture As String = String.Empty
         Dim entityName As String = String.Empty
 
-        Select Case settingsAccess
+        Select Case level
             Case Constants.SettingsAccessLevel.ProfileSetting
-                settingValues = GetSyncSettings(GetType(Constants.ProfileSyncSettings))
+                settingNames = GetSyncSettings(GetType(Constants.ProfileSyncSettings))
             Case Constants.SettingsAccessLevel.ZALNETIASetting
                 culture = "en-US"
-                settingValues = GetSyncSettings(GetType(ZALNETIA.My.Resources.ZALNETIASyncSettings))
+                settingNames = GetSyncSettings(GetType(ZALNETIA.My.Resources.ZALNETIASyncSettings))
                 appName = "ZALNETIA"
                 entityName = "Bugs"
             Case Constants.SettingsAccessLevel.JiraSetting
                 culture = "en-US"
-                settingValues = Constants.JiraSyncSettings.GetSettingsList
+                settingNames = Constants.JiraSyncSettings.GetSettingsList
                 appName = "JIRA"
                 entityName = "Bug"
         End Select
 
-        If settingValues Is Nothing Then Return
+        If settingNames Is Nothing Then Return
 
-        For Each va In settingValues
+        For Each settingName In settingNames
             Dim item As String = String.Empty
-            If va.ToLower = "syncmanagername" Then item = appName
-            If va.ToLower = "cultureinfoname" Then item = culture
-            If va.ToLower = "cutoffsynclogsafterthisnumberofrecords" Then item = 10000
-            If va.ToLower = "entityname" Then item = entityName
-            If va.ToLower = "jirawsdllink" Then item = "https://[jira server host]/"
-            If va.ToLower = "syncing-externalmask" Then item = "https://[jira server host]/browse/{CustomX}"
-            If va.ToLower = "syncing-bugtrackername" Then item = "JIRA"
-            If va.ToLower = "syncdirection" Then item = "Both"
+            If settingName.ToLower = "syncmanagername" Then item = appName
+            If settingName.ToLower = "cultureinfoname" Then item = culture
+            If settingName.ToLower = "cutoffsynclogsafterthisnumberofrecords" Then item = 10000
+            If settingName.ToLower = "entityname" Then item = entityName
+            If settingName.ToLower = "jirawsdllink" Then item = "https://[jira server host]/"
+            If settingName.ToLower = "syncing-externalmask" Then item = "https://[jira server host]/browse/{CustomX}"
+            If settingName.ToLower = "syncing-bugtrackername" Then item = "JIRA"
+            If settingName.ToLower = "syncdirection" Then item = "Both"
 
-            m_settingsAccess.InsertSettingItem(appId, va, item, settingsAccess)
+            m_settingsAccess.InsertSettingItem(appId, settingName, item, level)
         Next
     End Sub
 
@@ -180,11 +180,10 @@ Public Class AddSyncWindow
 
         Dim properties = classType.GetProperties()
         ' Resource classes name their settings in properties, ProfileSyncSettings in constants.
-        Dim values = (From oss In properties
-                     Where oss.PropertyType Is GetType(String)
-                     Select (oss.GetValue(Nothing, Nothing))).Concat(
-                     From fld In classType.GetFields() Where fld.IsLiteral AndAlso fld.FieldType Is GetType(String) Select fld.GetValue(Nothing)).Cast(Of String).ToList
-        Return values
+        Return (From prop In properties
+                Where prop.PropertyType Is GetType(String)
+                Select (prop.GetValue(Nothing, Nothing))).Concat(
+                From fld In classType.GetFields() Where fld.IsLiteral AndAlso fld.FieldType Is GetType(String) Select fld.GetValue(Nothing)).Cast(Of String).ToList
     End Function
 
     Private Sub Window_Loaded(sender As Object, e As RoutedEventArgs)

@@ -18,9 +18,7 @@ Public Module CommonUtils
       ' and what its value (which equals the expression definition) is.
       Dim x As Object = binding.DataItem
       Dim p As String = binding.ParentBinding.Path.Path
-      Dim ret As Object = x.[GetType]().GetProperty(p).GetValue(x, Nothing)
-
-      Return ret
+      Return x.[GetType]().GetProperty(p).GetValue(x, Nothing)
     End If
     Return value
   End Function

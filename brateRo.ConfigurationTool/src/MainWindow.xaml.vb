@@ -246,12 +246,10 @@ Public Class MainWindow
 
             Dim logId As Integer = lastSynkLog.SyncLogId
 
-            Dim sourse = From c In _applicationSettingsData.SyncLogs
+            dgdSyncLog.ItemsSource = From c In _applicationSettingsData.SyncLogs
                          Where (c.SyncApplicationId.HasValue AndAlso c.SyncApplicationId.Value = applicationId) And (c.SyncLogId >= logId)
                          Order By c.DateCreated Descending
                          Select c
-
-            dgdSyncLog.ItemsSource = sourse
         Else
 
             Dim changableApplication As SyncApplications = TryCast(ApplicationComboBox.SelectedItem, SyncApplications)

@@ -31,24 +31,24 @@ Public Class ProfileSettingsData
         ' dropped. If it resolves to Nothing, the field lists are skipped but the other lookups
         ' still load.
         MappingFields = ConfigurationToolApplication.GetInstance(Of IMappingFields)()
-        TryCast(m_internalManager, IInitializableByAppIdAndTempValues).Initialize(appId, tempZalnetiaUrl, tempZalnetiaProject, tempZalnetiaEntity)
+        m_internalManager.Initialize(appId, tempZalnetiaUrl, tempZalnetiaProject, tempZalnetiaEntity)
         ZALNETIAStatuses = m_internalManager.GetStatuses()
-        ZALNETIAUsers = TryCast(m_internalManager, ISyncManager).GetUsers()
+        ZALNETIAUsers = m_internalManager.GetUsers()
         If MappingFields IsNot Nothing Then
-            MappingFields.InternalFields = CType(m_internalManager, ISyncManager).GetNameFieldsForMapping()
+            MappingFields.InternalFields = m_internalManager.GetNameFieldsForMapping()
         End If
         ' The external manager must be initialized before GetMetadata and the other external
         ' getters below run.
-        TryCast(m_externalManager, IInitializableByAppIdAndTempValues).Initialize(appId, tempJiraUrl, tempJiraProject, tempJiraEntity)
+        m_externalManager.Initialize(appId, tempJiraUrl, tempJiraProject, tempJiraEntity)
         JIRAMetadata = m_externalManager.GetMetadata()
         If (MappingFields IsNot Nothing) Then
-            MappingFields.ExternalFields = CType(m_externalManager, ISyncManager).GetNameFieldsForMapping()
+            MappingFields.ExternalFields = m_externalManager.GetNameFieldsForMapping()
         End If
 
         JIRAStatuses = m_externalManager.GetStatuses()
         JIRAPriorities = m_externalManager.GetPriorities()
         JIRAResolutions = m_externalManager.GetResolutions()
-        JIRAUsers = CType(m_externalManager, ISyncManager).GetUsers()
+        JIRAUsers = m_externalManager.GetUsers()
 
     End Sub
 
@@ -59,8 +59,8 @@ Public Class ProfileSettingsData
     ''' </summary>
     Public Function CheckMappings(appId As Integer) As Boolean Implements IProfileSettingsData.CheckMappings
         ' The mapping manager has to be initialized for appId before CheckMappingFields runs.
-        DirectCast(_mappingManager, IInitializableByAppId).Initialize(appId)
-        Dim err = _mappingManager.CheckMappingFields(DirectCast(m_externalManager, ISyncManager).GetNameFieldsForMapping())
+        _mappingManager.Initialize(appId)
+        Dim err = _mappingManager.CheckMappingFields(m_externalManager.GetNameFieldsForMapping())
         If err IsNot Nothing AndAlso err.Any() Then
             Return False
         End If

@@ -189,7 +189,7 @@ Public Class ProxySettingsWindow
     Private Sub ProfilePasswordChanged()
         _profile.SyncSettings.Where(Function(x) x.AccessLevel = _system _
                                                 And x.SettingCode = "ProxyPassword") _
-            .FirstOrDefault().SettingValue = (CType(ProxyPasswordBox, PasswordBox)).Password
+            .FirstOrDefault().SettingValue = ProxyPasswordBox.Password
     End Sub
 
 #End Region

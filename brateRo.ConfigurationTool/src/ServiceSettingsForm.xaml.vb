@@ -46,9 +46,7 @@ Public Class ServiceSettingsForm
 	End Sub
 
 	Private Sub dgdTimeIntervalSettings_AutoGeneratingColumn(ByVal sender As Object, ByVal e As DataGridAutoGeneratingColumnEventArgs) Handles dgdTimeIntervalSettings.AutoGeneratingColumn
-		Dim pathColumnName = e.Column.Header.ToString.ToLower
-
-		Select Case pathColumnName
+		Select Case e.Column.Header.ToString.ToLower
 			' The Period* properties are hidden; other properties get a text column validated
 			' by TimePeriodColumnRule.
 			Case "periodendtime", "periodstarttime"
@@ -73,10 +71,9 @@ Public Class ServiceSettingsForm
 				e.Column = d_Column
 		End Select
 	End Sub
-	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Button_Ok.Click
+	Private Sub Button_Ok_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Button_Ok.Click
 		Try
-			Dim validationResult As Boolean = ValidateForm()
-			If validationResult Then
+			If ValidateForm() Then
 				SaveSettings()
 				' When periods were merged the settings are already saved, but the window
 				' stays open so the user can see the merged rows that SaveSettings rebound to
@@ -97,8 +94,7 @@ Public Class ServiceSettingsForm
 
 	Private Sub dgdTimeIntervalSettings_LoadingRow(ByVal sender As Object, ByVal e As DataGridRowEventArgs) Handles dgdTimeIntervalSettings.LoadingRow
 		e.Row.Style = TryCast(Resources(My.Resources.RowStyle), System.Windows.Style)
-		Dim newBindingGroup As BindingGroup = New BindingGroup()
-		e.Row.BindingGroup = newBindingGroup
+		e.Row.BindingGroup = New BindingGroup()
 		e.Row.BindingGroup.BeginEdit()
 	End Sub
 
@@ -170,9 +166,7 @@ Public Class ServiceSettingsForm
 				Button_Ok.IsEnabled = True
 				m_blnPeiodRowIsValid = True
 			End If
-			Dim column = e.Column
-			Dim columnName = column.Header.ToString
-			Select Case columnName
+			Select Case e.Column.Header.ToString
 				' This matches on header text, so the headers must stay the resource strings
 				' set in AutoGeneratingColumn.
 				Case My.Resources.StartTime
@@ -217,14 +211,14 @@ Public Class ServiceSettingsForm
 	End Sub
 
 	Private Sub ReadConfig()
-		Dim uri = Utils.GetWorkDirectory() & IO.Path.DirectorySeparatorChar & "Settings.xml"
+		Dim settingsFilePath = Utils.GetWorkDirectory() & IO.Path.DirectorySeparatorChar & "Settings.xml"
 
 		' Falls back to the service folder when the work directory has no Settings.xml.
-		If (New IO.FileInfo(uri).Exists = False) Then
-			uri = My.Settings.PathToService & IO.Path.DirectorySeparatorChar & "Settings.xml"
+		If (New IO.FileInfo(settingsFilePath).Exists = False) Then
+			settingsFilePath = My.Settings.PathToService & IO.Path.DirectorySeparatorChar & "Settings.xml"
 		End If
 
-		m_serviceLaunchSetting = m_serviceSettingManager.ReadSetting(uri)
+		m_serviceLaunchSetting = m_serviceSettingManager.ReadSetting(settingsFilePath)
 	End Sub
 
 	Private Sub FillForm(ByVal serviceSettings As IServiceSettingsInfo)

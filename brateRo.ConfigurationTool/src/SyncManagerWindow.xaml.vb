@@ -53,7 +53,7 @@ Partial Public Class SyncManagerWindow
         Dim addSyncWindow = ConfigurationToolApplication.GetInstance(Of AddSyncWindow)()
         addSyncWindow.Owner = Me
         AddHandler addSyncWindow.Closed, AddressOf AddAppWindow_Closed
-        Dim res = addSyncWindow.ShowDialog()
+        addSyncWindow.ShowDialog()
     End Sub
 
     Private Sub AddAppWindow_Closed(sender As Object, e As EventArgs)
@@ -139,9 +139,7 @@ Partial Public Class SyncManagerWindow
                 Dim appDisplayName = ""
                 ' IsAppExist fills appDisplayName by reference, and that name is used in the
                 ' overwrite prompt.
-                Dim isAppExist = m_settingsAccess.IsAppExist(xmlApp, appDisplayName)
-
-                If isAppExist Then
+                If m_settingsAccess.IsAppExist(xmlApp, appDisplayName) Then
                     Dim resultOverwrite = MessageBox.Show(String.Format("Profile with the name '{0}' is present. All existing settings of this profile will be replaced with values from backup. Continue?", appDisplayName), My.Resources.MainWindowTitle, MessageBoxButton.YesNo, MessageBoxImage.Question)
 
                     If resultOverwrite <> MessageBoxResult.Yes Then Return

@@ -68,37 +68,37 @@ Public Class ProfileBackupTests
     ''' </summary>
     Private Shared Sub AddSyncSettings(settingsAccess As ISettingsAccess, appId As Integer, level As SettingsAccessLevel)
         Dim appName As String = String.Empty
-        Dim settingValues As List(Of String) = Nothing
+        Dim settingNames As List(Of String) = Nothing
         Dim culture As String = String.Empty
         Dim entityName As String = String.Empty
 
         Select Case level
             Case SettingsAccessLevel.ProfileSetting
-                settingValues = GetType(ProfileSyncSettings).GetFields().Where(Function(f) f.IsLiteral AndAlso f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(Nothing))).ToList()
+                settingNames = GetType(ProfileSyncSettings).GetFields().Where(Function(f) f.IsLiteral AndAlso f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(Nothing))).ToList()
             Case SettingsAccessLevel.ZALNETIASetting
                 culture = "en-US"
-                settingValues = GetType(ZALNETIA.My.Resources.ZALNETIASyncSettings).GetProperties().Where(Function(p) p.PropertyType Is GetType(String)).Select(Function(p) CStr(p.GetValue(Nothing, Nothing))).ToList()
+                settingNames = GetType(ZALNETIA.My.Resources.ZALNETIASyncSettings).GetProperties().Where(Function(p) p.PropertyType Is GetType(String)).Select(Function(p) CStr(p.GetValue(Nothing, Nothing))).ToList()
                 appName = "ZALNETIA"
                 entityName = "Bugs"
             Case SettingsAccessLevel.JiraSetting
                 culture = "en-US"
-                settingValues = JiraSyncSettings.GetSettingsList
+                settingNames = JiraSyncSettings.GetSettingsList
                 appName = "JIRA"
                 entityName = "Bug"
         End Select
 
-        For Each va In settingValues
+        For Each settingName In settingNames
             Dim item As String = String.Empty
-            If va.ToLower = "syncmanagername" Then item = appName
-            If va.ToLower = "cultureinfoname" Then item = culture
-            If va.ToLower = "cutoffsynclogsafterthisnumberofrecords" Then item = 10000
-            If va.ToLower = "entityname" Then item = entityName
-            If va.ToLower = "jirawsdllink" Then item = "https://[jira server host]/"
-            If va.ToLower = "syncing-externalmask" Then item = "https://[jira server host]/browse/{CustomX}"
-            If va.ToLower = "syncing-bugtrackername" Then item = "JIRA"
-            If va.ToLower = "syncdirection" Then item = "Both"
+            If settingName.ToLower = "syncmanagername" Then item = appName
+            If settingName.ToLower = "cultureinfoname" Then item = culture
+            If settingName.ToLower = "cutoffsynclogsafterthisnumberofrecords" Then item = 10000
+            If settingName.ToLower = "entityname" Then item = entityName
+            If settingName.ToLower = "jirawsdllink" Then item = "https://[jira server host]/"
+            If settingName.ToLower = "syncing-externalmask" Then item = "https://[jira server host]/browse/{CustomX}"
+            If settingName.ToLower = "syncing-bugtrackername" Then item = "JIRA"
+            If settingName.ToLower = "syncdirection" Then item = "Both"
 
-            settingsAccess.InsertSettingItem(appId, va, item, level)
+            settingsAccess.InsertSettingItem(appId, settingName, item, level)
         Next
     End Sub
 
