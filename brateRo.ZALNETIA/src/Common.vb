@@ -96,79 +96,79 @@ Public Class Condition
     End Function
 
     Public Shared Function LT(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         ' A ConditionItem is used as the right-hand side as it is, so a field can be compared
         ' with a field. Any other value is wrapped and typed by its runtime type.
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        LT = New Condition(enumOperation.opLT, con, tt)
+        LT = New Condition(enumOperation.opLT, con, rightItem)
     End Function
     Public Shared Function LTE(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        LTE = New Condition(enumOperation.opLTE, con, tt)
+        LTE = New Condition(enumOperation.opLTE, con, rightItem)
     End Function
     Public Shared Function GT(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        GT = New Condition(enumOperation.opGT, con, tt)
+        GT = New Condition(enumOperation.opGT, con, rightItem)
     End Function
     Public Shared Function GTE(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        GTE = New Condition(enumOperation.opGTE, con, tt)
+        GTE = New Condition(enumOperation.opGTE, con, rightItem)
     End Function
     Public Shared Function EQU(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        EQU = New Condition(enumOperation.opEQU, con, tt)
+        EQU = New Condition(enumOperation.opEQU, con, rightItem)
     End Function
     Public Shared Function notEQU(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        notEQU = New Condition(enumOperation.opNOTEQU, con, tt)
+        notEQU = New Condition(enumOperation.opNOTEQU, con, rightItem)
     End Function
 
     Public Shared Function [LIKE](ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        [LIKE] = New Condition(enumOperation.opLIKE, con, tt)
+        [LIKE] = New Condition(enumOperation.opLIKE, con, rightItem)
     End Function
     Public Shared Function notLIKE(ByVal con As ConditionItem, ByVal con2 As Object) As Condition
-        Dim tt As ConditionItem
+        Dim rightItem As ConditionItem
         If Not (TypeOf (con2) Is ConditionItem) Then
-            tt = New ConditionItem(con2)
+            rightItem = New ConditionItem(con2)
         Else
-            tt = con2
+            rightItem = con2
         End If
-        notLIKE = New Condition(enumOperation.opNOTLIKE, con, tt)
+        notLIKE = New Condition(enumOperation.opNOTLIKE, con, rightItem)
     End Function
 
     Public Shared Function NULL(ByVal con As ConditionItem) As Condition
@@ -516,8 +516,7 @@ Public Module ConditionExtensions
             Dim serializer = New XmlSerializer(GetType(Condition))
             Dim xmlOut = XmlWriter.Create(writer)
             serializer.Serialize(xmlOut, condition)
-            Dim xml = writer.ToString()
-            Return xml
+            Return writer.ToString()
         End Using
     End Function
 End Module

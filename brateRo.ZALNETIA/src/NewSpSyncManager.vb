@@ -245,11 +245,9 @@ Public Class NewSpSyncManager
     Public Function GetChildItemsForItem(item As ISyncObject, childType As Integer) As List(Of ISyncObject) Implements IQACSyncManager.GetChildItemsForItem
         Select Case childType
             Case ChildEntityType.Notes
-                Dim notes = GetNotesForItem(item)
-                Return notes
+                Return GetNotesForItem(item)
             Case ChildEntityType.Attachments
-                Dim attachments = GetAttachmentsForItem(item)
-                Return attachments
+                Return GetAttachmentsForItem(item)
             Case Else
                 Throw New ZalnetiaException("child type is not known")
         End Select
@@ -319,15 +317,14 @@ Public Class NewSpSyncManager
 
             Dim info As psWS.Attachments_AddResponse = m_objService.Attachments_Add(New psWS.Attachments_AddRequest(m_objAuthData, attachmentInfo, attachmentData, False))
             If info IsNot Nothing Then
-                Dim NewIdAttachmentres As Integer = info.Attachments_AddResult
+                Dim newAttachmentId As Integer = info.Attachments_AddResult
 
                 ' The add call returns only the new id, so the list is reloaded to build the
                 ' full object.
                 Dim attach = (From att As psWS.Attachment In m_objService.Attachments_GetAttachmentsList(m_objAuthData, m_strEntityName, CInt(item.SyncObjectId))
-                              Where att.AttachmentId = NewIdAttachmentres).FirstOrDefault()
+                              Where att.AttachmentId = newAttachmentId).FirstOrDefault()
                 If attach IsNot Nothing Then
-                    Dim SyncObjectNew = ConvertFromAttachment(attach)
-                    Return SyncObjectNew
+                    Return ConvertFromAttachment(attach)
                 Else
                     Throw New Exception
                 End If
@@ -468,9 +465,7 @@ Public Class NewSpSyncManager
         Select Case m_strEntityName
             Case "Defects", "Bugs"
                 Try
-                    Dim Result As String() = m_objService.Bugs_GetStatuses(m_objAuthData)
-
-                    Return Result
+                    Return m_objService.Bugs_GetStatuses(m_objAuthData)
                 Catch ex As WebException
                     Throw New ConnectionException(String.Format("An error occurred while connecting to the ALM/QAComplete server: {0}", ex.Message))
                 Catch ex As web.Services.Protocols.SoapException
@@ -877,7 +872,7 @@ Public Class NewSpSyncManager
                         ' replacement runs afterwards, so the replacement text is never passed
                         ' through the encoder.
                         Dim ConvertedLettersToUnicodeCode = ConvertLettersToUnicodeCode(spFieldValue)
-                        Result = ReplaceGreaterAndSmallerСharacters(spFieldType, ConvertedLettersToUnicodeCode)
+                        Result = ReplaceGreaterAndSmallerCharacters(spFieldType, ConvertedLettersToUnicodeCode)
                     End If
                 Case "DateTime"
                     If spFieldName.ToLower Like My.Resources.CustomFieldOneDigit.ToLower OrElse spFieldName.ToLower Like My.Resources.CustomFieldTwoDigit.ToLower Then
@@ -1016,10 +1011,10 @@ Public Class NewSpSyncManager
                             ' restored in Finally, so a failed cast never leaves the
                             ' application culture changed for the fields that follow.
                             My.Application.ChangeCulture(My.Resources.enUS)
-                            Dim nmouvelleMethode = Me.GetType().GetMethod(My.Resources.MakeCast).MakeGenericMethod(objPropertyType)
+                            Dim makeCastMethod = Me.GetType().GetMethod(My.Resources.MakeCast).MakeGenericMethod(objPropertyType)
                             Try
 
-                                objParseData = nmouvelleMethode.Invoke(Nothing, New Object() {objParseData})
+                                objParseData = makeCastMethod.Invoke(Nothing, New Object() {objParseData})
                             Catch ex As Exception
                                 ' write exception to LOG
                                 nameOfFunc = "Cast"
@@ -1140,8 +1135,7 @@ Public Class NewSpSyncManager
 
     Private Overloads Function ConvertFromSpEntity(objectId As Integer, spObject As Object, objectType As System.Type) As ISyncObject
         Dim syncObject As ISyncObject
-        Dim EntityName As String = m_strEntityName
-        syncObject = New SPSyncObject(EntityName, objectId.ToString(), m_strDateUpdatedFieldName, m_tspTimeZoneOffset)
+        syncObject = New SPSyncObject(m_strEntityName, objectId.ToString(), m_strDateUpdatedFieldName, m_tspTimeZoneOffset)
         Dim fieldType As String
         'Here get all fields entityObject and add data in SyncObject.
         For Each fieldObject As PropertyInfo In objectType.GetProperties
@@ -1420,8 +1414,7 @@ Public Class NewSpSyncManager
     ''' returns an empty syncobject for the current external storage
     ''' </summary>
     Public Function GetEmptySyncObject(syncObjectId As String) As ISyncObject Implements IQACSyncManager.GetEmptySyncObject
-        Dim entityName As String = m_strEntityName ' The name of external storage (Deverlopment storage, QAComplete project etc.)
-        Return (New SPSyncObject(entityName, syncObjectId,
+        Return (New SPSyncObject(m_strEntityName, syncObjectId,
                                  m_strDateUpdatedFieldName, m_tspTimeZoneOffset))
     End Function
 
@@ -1543,8 +1536,7 @@ Public Class NewSpSyncManager
     End Function
 
     Private Sub DeleteNote(entity As ISyncObject, note As ISyncObject)
-        Dim id = note.SyncObjectId
-        m_objService.Notes_Delete(m_objAuthData, m_strEntityName, Integer.Parse(id))
+        m_objService.Notes_Delete(m_objAuthData, m_strEntityName, Integer.Parse(note.SyncObjectId))
     End Sub
 
     ''' <summary>
@@ -1596,7 +1588,7 @@ Public Class NewSpSyncManager
     ''' <remarks>
     ''' This function is designed to correctly encode and decode symbols '&' and '>','<' for data fields of type "String" and "RichText"
     ''' </remarks>
-    Private Function ReplaceGreaterAndSmallerСharacters(ByVal SPFieldType As String, ByVal SPFieldValue As String) As String
+    Private Function ReplaceGreaterAndSmallerCharacters(ByVal SPFieldType As String, ByVal SPFieldValue As String) As String
         ' Type names match case-insensitively; any type other than String and RichText is
         ' returned unchanged.
         Select Case SPFieldType.ToLower

@@ -378,7 +378,7 @@ Public Class SPSyncManager
                         ' Every character with code 128 or above is encoded first. Then the angle
                         ' brackets are replaced in the way required by the field type.
                         strReplaceChar = ConvertLettersToUnicodeCode(SPFieldValue)
-                        obOut = Me.ReplaceGreaterAndSmallerСharacters(SPFieldType, strReplaceChar)
+                        obOut = Me.ReplaceGreaterAndSmallerCharacters(SPFieldType, strReplaceChar)
                     End If
                 Case "DateTime"
                     If SPFieldName.ToLower Like My.Resources.CustomFieldOneDigit.ToLower Or SPFieldName.ToLower Like My.Resources.CustomFieldTwoDigit.ToLower Then
@@ -1026,7 +1026,7 @@ Public Class SPSyncManager
     ''' Only the "String" and "RichText" types, compared without case, are changed, and each uses
     ''' its own replacement resources. Values of any other type are returned unchanged.
     ''' </summary>
-    Private Function ReplaceGreaterAndSmallerСharacters(ByVal SPFieldType As String, ByVal SPFieldValue As String) As String
+    Private Function ReplaceGreaterAndSmallerCharacters(ByVal SPFieldType As String, ByVal SPFieldValue As String) As String
         Select Case SPFieldType.ToLower
             Case "String".ToLower
                 SPFieldValue = SPFieldValue.Replace(My.Resources.GreaterСharacter, My.Resources.GreaterСharacterStringType)

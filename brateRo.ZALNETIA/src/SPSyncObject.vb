@@ -15,13 +15,12 @@ Public Class SPSyncObject
         ' The original-id key is matched ignoring case and stored under the OriginalId name;
         ' GetFieldValue maps the same way.
         Dim strFieldName As String = If(fieldName.ToLower = My.Resources.OriginalIdKey.ToLower, My.Resources.OriginalId, fieldName)
-        Dim strFieldValue As String = fieldValue
         'set internal field if dataUpdates was updated. 
         'Need to determine if we going to update from and to JIRA and from and to ZALNETIA
         If fieldName.ToLower = m_strDateUpdatedFieldName.ToLower Then
             FillDateUpdated(fieldValue)
         End If
-        MyBase.SetFieldValue(strFieldName, strFieldValue)
+        MyBase.SetFieldValue(strFieldName, fieldValue)
     End Sub
 
     Public Overrides Function GetFieldValue(ByVal FieldName As String) As String
