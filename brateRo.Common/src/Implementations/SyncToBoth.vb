@@ -16,10 +16,10 @@ Public Class SyncToBoth
     Public Overrides Function DiffSyncLogic(internalManager As IQACSyncManager, externalManager As IRestJIRASyncManager) As List(Of ISyncUpdatedInfo)
         Dim syncConflicts As New List(Of ISyncUpdatedInfo)
 
-        'push increments to jira
+        'push increments to zalnetia
         syncConflicts.AddRange(m_syncUniversal.ProcessSyncReturnConfilcts(internalManager, externalManager, New List(Of ISyncUpdatedInfo)))
 
-        'push increments to zalnetia
+        'push increments to jira
         syncConflicts.AddRange(m_syncUniversal.ProcessSyncReturnConfilcts(externalManager, internalManager, syncConflicts))
 
         Return syncConflicts
