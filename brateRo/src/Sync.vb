@@ -59,10 +59,10 @@ Public Class SyncRunner
             'инициализация классов
             Array.ForEach(m_initializable, Sub(item) item.Initialize(Application.SyncApplicationId))
             'проверка полей на баги (если сетевые, вывод в лог обнаруженные поля, вкладка End Sync, колонка Message)
-            Dim networkFields As IEnumerable(Of String) = m_newMappingManager.CheckMappingFields(m_jiraSyncManager.GetNameFieldsForMapping()).ToList()
+            Dim corruptedFields As IEnumerable(Of String) = m_newMappingManager.CheckMappingFields(m_jiraSyncManager.GetNameFieldsForMapping()).ToList()
 
             'добавление проигнорированных полей в ResolvedFields 
-            m_newMappingManager.ResolvedFields = m_jiraSyncManager.ResolveMissedFields(networkFields)
+            m_newMappingManager.ResolvedFields = m_jiraSyncManager.ResolveMissedFields(corruptedFields)
 
             ' This is counted before the direction is known, so failed runs are counted too.
             m_statistics.StartSyncCounter.IncCounter()
@@ -102,8 +102,8 @@ Public Class SyncRunner
                 ' "#0" rounds to whole seconds, e.g. 75.6 s is logged as "76".
                 m_logManager.WriteMessageToLog(String.Format(InformationMessages.SyncEnd, (endSync - beginSyncDate).TotalSeconds.ToString("#0"), beginSyncDate.ToString(New CultureInfo(My.Resources.Resources.enUS)), endSync.ToString(New CultureInfo(My.Resources.Resources.enUS))), "End sync", "Information")
                 ' The corrupted-field warning is written only after a successful sync.
-                If networkFields IsNot Nothing AndAlso networkFields.Any() Then
-                    m_logManager.WriteToLog(String.Format(InformationMessages.FoundCorruptedFields, String.Join(",", networkFields)), "End sync", "Warning", String.Empty, String.Empty)
+                If corruptedFields IsNot Nothing AndAlso corruptedFields.Any() Then
+                    m_logManager.WriteToLog(String.Format(InformationMessages.FoundCorruptedFields, String.Join(",", corruptedFields)), "End sync", "Warning", String.Empty, String.Empty)
                 End If
             Catch ex As Exception
                 ' Failures inside the sync itself are logged under "End sync" with the stack

@@ -59,24 +59,24 @@ Namespace Implementations
             ' Otherwise the runtime class names are compared with the managers configured at the
             ' source and destination levels. This reads the settings of all levels, not just this
             ' manager's.
-            Dim managers As IEnumerable(Of ISyncSettings) = ObjSettingsAccess.GetSettings(ApplicationId)
+            Dim appSettings As IEnumerable(Of ISyncSettings) = ObjSettingsAccess.GetSettings(ApplicationId)
 
-            Dim strSyncDir = managers.FirstOrDefault(Function(item) item.AccessLevel = Constants.SettingsAccessLevel.SourceSyncManager And item.SettingCode = My.Resources.SyncManagerName) _
+            Dim strSourceMan = appSettings.FirstOrDefault(Function(item) item.AccessLevel = Constants.SettingsAccessLevel.SourceSyncManager And item.SettingCode = My.Resources.SyncManagerName) _
                                          ?.SettingValue
-            Dim strRecieverMan = managers.FirstOrDefault(Function(item) item.AccessLevel = Constants.SettingsAccessLevel.DestinationSyncManager And item.SettingCode = My.Resources.SyncManagerName) _
+            Dim strRecieverMan = appSettings.FirstOrDefault(Function(item) item.AccessLevel = Constants.SettingsAccessLevel.DestinationSyncManager And item.SettingCode = My.Resources.SyncManagerName) _
                                          ?.SettingValue
             ' If either side is not configured, the direction cannot be decided.
-            If String.IsNullOrEmpty(strSyncDir) Or (String.IsNullOrEmpty(strRecieverMan)) Then Return "Unknown"
-            Dim qManagerSelector = New ManagerSelector
-            Dim strSourceManagerInPref As String = qManagerSelector.GetClassName(strSyncDir)
-            Dim strRecieverManagerInPref As String = qManagerSelector.GetClassName(strRecieverMan)
+            If String.IsNullOrEmpty(strSourceMan) Or (String.IsNullOrEmpty(strRecieverMan)) Then Return "Unknown"
+            Dim objManagerSelector = New ManagerSelector
+            Dim strSourceManagerInPref As String = objManagerSelector.GetClassName(strSourceMan)
+            Dim strRecieverManagerInPref As String = objManagerSelector.GetClassName(strRecieverMan)
             Dim strSourceManager As String = sourceManager.GetType().Name
-            Dim strRecieverManagerM As String = recieverManager.GetType().Name
+            Dim strRecieverManager As String = recieverManager.GetType().Name
 
             ' Configured source sending to configured destination is ToExternal, and the reverse
             ' pairing is ToInternal. Any other pairing gives Unknown.
-            If strSourceManager = strSourceManagerInPref And strRecieverManagerM = strRecieverManagerInPref Then Return "ToExternal"
-            If strSourceManager = strRecieverManagerInPref And strRecieverManagerM = strSourceManagerInPref Then Return "ToInternal"
+            If strSourceManager = strSourceManagerInPref And strRecieverManager = strRecieverManagerInPref Then Return "ToExternal"
+            If strSourceManager = strRecieverManagerInPref And strRecieverManager = strSourceManagerInPref Then Return "ToInternal"
             Return "Unknown"
         End Function
 

@@ -58,11 +58,11 @@ Public Class SyncKeyManager
         ' Only -1, 0 and 1 are accepted; any other value throws instead of returning an empty
         ' list.
         Select Case childKeyType
-            Case -1
+            Case Constants.ChildKeyType.NotAChild
                 Return m_objSyncKeysAccess.GetSyncKeys(Me.ApplicationId)
-            Case 0
+            Case Constants.ChildKeyType.Note
                 Return m_objSyncKeysAccess.GetNotesSyncKeys(Me.ApplicationId)
-            Case 1
+            Case Constants.ChildKeyType.Attachment
                 Return m_objSyncKeysAccess.GetAttachmentsSyncKeys(Me.ApplicationId)
             Case Else
                 Throw New ArgumentException($"Unknown or unsupported ChildKeyType: '{childKeyType}'.")

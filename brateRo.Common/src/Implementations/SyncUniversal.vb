@@ -53,14 +53,14 @@ Namespace Implementations
             '--------------------- NEW SYNCHRONIZATION CODE BEGIN ---------------------
             Dim waitHandle As New EventWaitHandle(True, EventResetMode.AutoReset, My.Resources.WaitRecordSyncEnd)
             Dim collUpdatedItems As New List(Of ISyncUpdatedInfo)
-            Dim MySyncInfoForWorkItems As New Dictionary(Of String, String)
+            Dim syncedItemIds As New Dictionary(Of String, String)
 
             Dim timeOffset = DateTimeOffset.Now.Offset
 
             ' The variable below contains the time difference between 2 computers in ticks.
-            Dim clientServerDelta As TimeSpan = DateTimeOffset.Now.ToLocalTime() - recieverManager.GetServerTime().ToLocalTime()
+            Dim recieverServerDelta As TimeSpan = DateTimeOffset.Now.ToLocalTime() - recieverManager.GetServerTime().ToLocalTime()
             ' The variable below contains the time difference between 2 computers in ticks.
-            Dim clientServerDelta2 As TimeSpan = DateTimeOffset.Now.ToLocalTime() - sourceManager.GetServerTime().ToLocalTime()
+            Dim sourceServerDelta As TimeSpan = DateTimeOffset.Now.ToLocalTime() - sourceManager.GetServerTime().ToLocalTime()
 
             ' The following variable identifies the direction of synchronization. The possible values are 'ToInternal' and 'ToExternal'.
             Dim strSynchronizationDirection As String = m_settingsManager.GetSyncDirectionFromManagers(sourceManager, recieverManager)
@@ -77,7 +77,7 @@ Namespace Implementations
 
             Dim strLastSyncDate As String = String.Empty
             Try
-                strLastSyncDate = CType(m_settingsManager, ISettingsManager).GetSettingValue(My.Resources.DateOfLastBeginSync)
+                strLastSyncDate = m_settingsManager.GetSettingValue(My.Resources.DateOfLastBeginSync)
             Catch ex As Exception
 
             End Try
@@ -86,8 +86,7 @@ Namespace Implementations
             Dim items As New List(Of ISyncObject) 'Containes WorkItems for synchronization
 
             If Date.TryParse(strLastSyncDate, New Globalization.CultureInfo(My.Resources.enUS), Globalization.DateTimeStyles.None, objLastSyncDate) Then
-                Dim objLastSyncTemp = New DateTimeOffset(objLastSyncDate, timeOffset)
-                items = sourceManager.GetItemsFromDate(objLastSyncTemp + clientServerDelta2)
+                items = sourceManager.GetItemsFromDate(New DateTimeOffset(objLastSyncDate, timeOffset) + sourceServerDelta)
             Else
                 items = sourceManager.GetItemsFromDate(New DateTimeOffset(DateTime.MinValue, New TimeSpan(0)))
             End If
@@ -103,7 +102,7 @@ Namespace Implementations
                 ' get an empty one that we can populate
                 Dim strItemId = String.Empty
                 Dim strCurrentItemId = sourceItem.SyncObjectId
-                struUpdatedSyncKey = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, -1)
+                struUpdatedSyncKey = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, Constants.ChildKeyType.NotAChild)
 
                 If Not struUpdatedSyncKey Is Nothing Then
                     strItemId = If(strSynchronizationDirection = "ToInternal", struUpdatedSyncKey.InternalPKValue, struUpdatedSyncKey.ExternalPKValue)
@@ -154,10 +153,10 @@ Namespace Implementations
 
                                 Dim mergeWasMade As Boolean = False
                                 'Merge
-                                If (recieverItem.DateUpdated.LocalDateTime - clientServerDelta).CompareToWithDelta(struUpdatedSyncKey.DateUpdated) > 0 Then
+                                If (recieverItem.DateUpdated.LocalDateTime - recieverServerDelta).CompareToWithDelta(struUpdatedSyncKey.DateUpdated) > 0 Then
                                     If Not collUpdatedItemsCorrelation.Any(Function(cf) cf.SyncKey.SyncKeyId = struUpdatedSyncKey.SyncKeyId) Then
                                         'No need to merge if it is done on the first phase 
-                                        objSyncObjectItem = m_syncObjectMerge.MergeSyncObjects(recieverItem, sourceItem, clientServerDelta, clientServerDelta2)
+                                        objSyncObjectItem = m_syncObjectMerge.MergeSyncObjects(recieverItem, sourceItem, recieverServerDelta, sourceServerDelta)
                                         mergeWasMade = True
                                     End If
 
@@ -167,7 +166,7 @@ Namespace Implementations
                                 recieverManager.UpdateItem(objSyncObjectItem, strItemId, False)
 
                                 'Update sync keys
-                                m_syncKeyManager.UpdateSyncKey(strItemId, strCurrentItemId, strSynchronizationDirection, Nothing, -1, Nothing)
+                                m_syncKeyManager.UpdateSyncKey(strItemId, strCurrentItemId, strSynchronizationDirection, Nothing, Constants.ChildKeyType.NotAChild, Nothing)
 
                                 collUpdatedItems.Add(New SyncUpdatedInfo() With {.SyncKey = struUpdatedSyncKey, .WasMerged = mergeWasMade, .Direction = strSynchronizationDirection})
                                 ' Report success to the log
@@ -198,8 +197,8 @@ Namespace Implementations
 
                                 End If
 
-                                m_syncKeyManager.AddSyncKey(strItemId, strCurrentItemId, strSynchronizationDirection, Nothing, -1, Nothing)
-                                struUpdatedSyncKey = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, -1)
+                                m_syncKeyManager.AddSyncKey(strItemId, strCurrentItemId, strSynchronizationDirection, Nothing, Constants.ChildKeyType.NotAChild, Nothing)
+                                struUpdatedSyncKey = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, Constants.ChildKeyType.NotAChild)
 
                                 collUpdatedItems.Add(New SyncUpdatedInfo() With {.SyncKey = struUpdatedSyncKey, .WasMerged = False, .Direction = strSynchronizationDirection})
                                 ' Report success to the log
@@ -225,12 +224,12 @@ Namespace Implementations
                         waitHandle.Set()
                     End Try
                 End If
-                If Not MySyncInfoForWorkItems.ContainsKey(strCurrentItemId) Then
-                    MySyncInfoForWorkItems(strCurrentItemId) = strItemId
+                If Not syncedItemIds.ContainsKey(strCurrentItemId) Then
+                    syncedItemIds(strCurrentItemId) = strItemId
                 End If
 
                 ' Get the source child items
-                Dim itemNotes As List(Of ISyncObject) = sourceManager.GetChildItemsForItem(sourceItem, 0)
+                Dim itemNotes As List(Of ISyncObject) = sourceManager.GetChildItemsForItem(sourceItem, Constants.ChildKeyType.Note)
 
                 If Not itemNotes Is Nothing AndAlso itemNotes.Any() Then
                     ' Process notes
@@ -240,7 +239,7 @@ Namespace Implementations
                         Dim strCurrentNoteId = sourceNote.SyncObjectId
                         Dim recieverParentItem As ISyncObject = recieverManager.GetItem(strItemId)
                         ' We can check the sync key manager here to see if it is there first or not
-                        Dim struUpdatedNoteSyncKey As ISyncKeys = m_syncKeyManager.GetSyncKey(strCurrentNoteId, strSynchronizationDirection, 0)
+                        Dim struUpdatedNoteSyncKey As ISyncKeys = m_syncKeyManager.GetSyncKey(strCurrentNoteId, strSynchronizationDirection, Constants.ChildKeyType.Note)
                         If Not struUpdatedNoteSyncKey Is Nothing Then
                             strNoteId = If(strSynchronizationDirection = "ToInternal", struUpdatedNoteSyncKey.InternalPKValue, struUpdatedNoteSyncKey.ExternalPKValue)
                         End If
@@ -248,11 +247,11 @@ Namespace Implementations
                         If String.IsNullOrEmpty(strNoteId) Then
                             ' add note
                             Try
-                                strNoteId = recieverManager.AddChildItem(recieverParentItem, m_converter.ConvertChildItem(sourceNote), 0).SyncObjectId
-                                m_syncKeyManager.AddSyncKey(strNoteId, sourceNote.SyncObjectId, strSynchronizationDirection, struUpdatedSyncKey.SyncKeyId, 0, Nothing)
+                                strNoteId = recieverManager.AddChildItem(recieverParentItem, m_converter.ConvertChildItem(sourceNote), Constants.ChildKeyType.Note).SyncObjectId
+                                m_syncKeyManager.AddSyncKey(strNoteId, sourceNote.SyncObjectId, strSynchronizationDirection, struUpdatedSyncKey.SyncKeyId, Constants.ChildKeyType.Note, Nothing)
                                 If strSynchronizationDirection = "ToExternal" Then
-                                    Dim recieverNote2 As ISyncObject = recieverManager.GetChildItem(strNoteId, recieverParentItem.SyncObjectId, 0)
-                                    sourceManager.UpdateChildItem(m_converter.ConvertChildItem(recieverNote2), sourceNote.SyncObjectId, recieverParentItem.SyncObjectId, 0, True)
+                                    Dim addedRecieverNote As ISyncObject = recieverManager.GetChildItem(strNoteId, recieverParentItem.SyncObjectId, Constants.ChildKeyType.Note)
+                                    sourceManager.UpdateChildItem(m_converter.ConvertChildItem(addedRecieverNote), sourceNote.SyncObjectId, recieverParentItem.SyncObjectId, Constants.ChildKeyType.Note, True)
                                 End If
                                 strResultMessage = String.Format("{0} {1}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), "A note was successfully added.")
                                 m_logManager.WriteToLog(strResultMessage, "Add", "Success", IIf(strSynchronizationDirection = "ToInternal", strNoteId, sourceNote.SyncObjectId), IIf(strSynchronizationDirection = "ToInternal", sourceNote.SyncObjectId, strNoteId))
@@ -265,13 +264,13 @@ Namespace Implementations
 
                         Try
 
-                            recieverNote = recieverManager.GetChildItem(strNoteId, recieverParentItem.SyncObjectId, 0)
+                            recieverNote = recieverManager.GetChildItem(strNoteId, recieverParentItem.SyncObjectId, Constants.ChildKeyType.Note)
 
                             If Not recieverNote Is Nothing Then
                                 ' update only if we have a datetime on the source and it is greater than the reciever note
                                 If DateTime.Compare(sourceNote.DateUpdated.LocalDateTime, struUpdatedNoteSyncKey.DateUpdated) > 0 Then
-                                    recieverManager.UpdateChildItem(m_converter.ConvertChildItem(sourceNote), recieverNote.SyncObjectId, recieverParentItem.SyncObjectId, 0, False)
-                                    m_syncKeyManager.UpdateSyncKey(strNoteId, sourceNote.SyncObjectId, strSynchronizationDirection, struUpdatedSyncKey.SyncKeyId, 0, Nothing)
+                                    recieverManager.UpdateChildItem(m_converter.ConvertChildItem(sourceNote), recieverNote.SyncObjectId, recieverParentItem.SyncObjectId, Constants.ChildKeyType.Note, False)
+                                    m_syncKeyManager.UpdateSyncKey(strNoteId, sourceNote.SyncObjectId, strSynchronizationDirection, struUpdatedSyncKey.SyncKeyId, Constants.ChildKeyType.Note, Nothing)
                                     strResultMessage = String.Format("{0} {1}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), "A note was updated.")
                                     m_logManager.WriteToLog(strResultMessage, "Update", "Success", IIf(strSynchronizationDirection = "ToInternal", strNoteId, sourceNote.SyncObjectId), IIf(strSynchronizationDirection = "ToInternal", sourceNote.SyncObjectId, strNoteId))
                                 End If
@@ -288,7 +287,7 @@ Namespace Implementations
                 ' Process attachments
 
                 ' Get the source child items
-                Dim itemAttachments As IEnumerable(Of ISyncObject) = sourceManager.GetChildItemsForItem(sourceItem, 1)
+                Dim itemAttachments As IEnumerable(Of ISyncObject) = sourceManager.GetChildItemsForItem(sourceItem, Constants.ChildKeyType.Attachment)
 
                 Dim intMaxAttachmentSize As Integer = m_settingsManager.GetMaxAttachmentSize * 1024
 
@@ -297,8 +296,8 @@ Namespace Implementations
                         ' Copy them one by one. If the binary changed, do not update the attachment - create new
 
                         Try
-                            Dim struUpdatedAttachmentSyncKey As ISyncKeys = m_syncKeyManager.GetSyncKey(sourceAttachment.SyncObjectId, strSynchronizationDirection, 1)
-                            Dim struUpdatedSyncKeyWithParentKey As ISyncKeys = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, -1)
+                            Dim struUpdatedAttachmentSyncKey As ISyncKeys = m_syncKeyManager.GetSyncKey(sourceAttachment.SyncObjectId, strSynchronizationDirection, Constants.ChildKeyType.Attachment)
+                            Dim struUpdatedSyncKeyWithParentKey As ISyncKeys = m_syncKeyManager.GetSyncKey(strCurrentItemId, strSynchronizationDirection, Constants.ChildKeyType.NotAChild)
 
                             ' Check to see if the file size is okay
                             Dim strAttachmentSize As String = sourceAttachment.GetFieldValue("size")
@@ -375,7 +374,7 @@ Namespace Implementations
                                 Dim receiverAttachment As ISyncObject = recieverManager.AddAttachmentToItem(attachmentData,
                                                                                                             attachmentFilename, recieverItem)
                                 m_syncKeyManager.AddSyncKey(receiverAttachment.SyncObjectId, sourceAttachment.SyncObjectId,
-                                                            strSynchronizationDirection, struUpdatedSyncKeyWithParentKey.SyncKeyId, 1, Nothing)
+                                                            strSynchronizationDirection, struUpdatedSyncKeyWithParentKey.SyncKeyId, Constants.ChildKeyType.Attachment, Nothing)
 
                                 strResultMessage = String.Format("Attachment '{0}' was successfully added.",
                                                                     attachmentFilename)
@@ -398,13 +397,13 @@ Namespace Implementations
                 End If
             Next
 
-            Dim strExistingSyncKeyIds = m_syncKeyManager.GetSyncKeys(-1).ToList()
-            Dim strExistingItemIds = sourceManager.GetExistingItemIdsFromList(strExistingSyncKeyIds.Select(Function(x) IIf(strSynchronizationDirection = "ToInternal", x.ExternalPKValue.ToString(), x.InternalPKValue.ToString()).ToString()).ToList()).ToList()
+            Dim existingSyncKeys = m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.NotAChild).ToList()
+            Dim strExistingItemIds = sourceManager.GetExistingItemIdsFromList(existingSyncKeys.Select(Function(x) IIf(strSynchronizationDirection = "ToInternal", x.ExternalPKValue.ToString(), x.InternalPKValue.ToString()).ToString()).ToList()).ToList()
 
             ' We need to check if some work items need to be deleted
-            For Each sk In strExistingSyncKeyIds
+            For Each sk In existingSyncKeys
                 ' Check if this item was just synchronized.
-                If Not MySyncInfoForWorkItems.ContainsKey(IIf(strSynchronizationDirection = "ToInternal", sk.ExternalPKValue, sk.InternalPKValue)) AndAlso Not strExistingItemIds.Contains(IIf(strSynchronizationDirection = "ToInternal", sk.ExternalPKValue, sk.InternalPKValue)) Then
+                If Not syncedItemIds.ContainsKey(IIf(strSynchronizationDirection = "ToInternal", sk.ExternalPKValue, sk.InternalPKValue)) AndAlso Not strExistingItemIds.Contains(IIf(strSynchronizationDirection = "ToInternal", sk.ExternalPKValue, sk.InternalPKValue)) Then
                     ' If the item was deleted on both sides, they will remain synchronized
                     ' If the item was modified locally, its parent will be updated as well and we will get a notification. That is, nothing to do.
                     ' If the item was modified on the remote side, we need to decide whether we should delete it or not. 
@@ -443,12 +442,12 @@ Namespace Implementations
                 End If
             Next
 
-            For Each sk In m_syncKeyManager.GetSyncKeys(0)
-                DeleteChildItem(sk, recieverManager, sourceManager, strSynchronizationDirection, 0)
+            For Each sk In m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.Note)
+                DeleteChildItem(sk, recieverManager, sourceManager, strSynchronizationDirection, Constants.ChildKeyType.Note)
             Next
 
-            For Each sk In m_syncKeyManager.GetSyncKeys(1)
-                DeleteChildItem(sk, recieverManager, sourceManager, strSynchronizationDirection, 1)
+            For Each sk In m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.Attachment)
+                DeleteChildItem(sk, recieverManager, sourceManager, strSynchronizationDirection, Constants.ChildKeyType.Attachment)
             Next
 
             Return collUpdatedItems
@@ -462,9 +461,9 @@ Namespace Implementations
 
         Private Sub DeleteSyncKey(ByVal objSyncKey As ISyncKeys)
             Dim collSyncKeys As New List(Of ISyncKeys)
-            If objSyncKey.ChildType = -1 Then
-                collSyncKeys.AddRange(From sk As ISyncKeys In m_syncKeyManager.GetSyncKeys(0) Where sk.ParentKeyId.Value = objSyncKey.SyncKeyId)
-                collSyncKeys.AddRange(From sk As ISyncKeys In m_syncKeyManager.GetSyncKeys(1) Where sk.ParentKeyId.Value = objSyncKey.SyncKeyId)
+            If objSyncKey.ChildType = Constants.ChildKeyType.NotAChild Then
+                collSyncKeys.AddRange(From sk As ISyncKeys In m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.Note) Where sk.ParentKeyId.Value = objSyncKey.SyncKeyId)
+                collSyncKeys.AddRange(From sk As ISyncKeys In m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.Attachment) Where sk.ParentKeyId.Value = objSyncKey.SyncKeyId)
             End If
             collSyncKeys.Add(objSyncKey)
 
@@ -475,7 +474,7 @@ Namespace Implementations
 
         Private Sub DeleteChildItem(ByVal childItemKey As ISyncKeys, ByVal recieverManager As ISyncManager, ByVal sourceManager As ISyncManager, ByVal strSyncDirection As String, ByVal childType As Integer)
             ' If the parent key is missing, only the child key is deleted. If the source child item is gone, the receiver child item and its key are deleted.
-            Dim parentKey = m_syncKeyManager.GetSyncKeys(-1).FirstOrDefault(Function(x) x.SyncKeyId = childItemKey.ParentKeyId.Value)
+            Dim parentKey = m_syncKeyManager.GetSyncKeys(Constants.ChildKeyType.NotAChild).FirstOrDefault(Function(x) x.SyncKeyId = childItemKey.ParentKeyId.Value)
 
             ' Check if the parent key still exists
             If parentKey Is Nothing Then
@@ -505,9 +504,9 @@ Namespace Implementations
 
                 Dim strItemType As String = "unknown item"
                 Select Case childType
-                    Case 0
+                    Case Constants.ChildKeyType.Note
                         strItemType = "note"
-                    Case 1
+                    Case Constants.ChildKeyType.Attachment
                         strItemType = "attachment"
                 End Select
                 Dim strResultMessage = String.Format("{0} {1}", IIf(strSyncDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), String.Format("Deleting {0}.", strItemType))

@@ -17,7 +17,7 @@ Public Class LogDBAccess
     Private ReadOnly m_sqlCeEngine As System.Data.SqlServerCe.SqlCeEngine
     Private ReadOnly m_connectionString As String
 
-    Private Shared m_objLogAccess As LogDB
+    Private Shared m_objLogDB As LogDB
 
     Sub New(ByVal sqlCeEngine As System.Data.SqlServerCe.SqlCeEngine, ByVal connectionString As String)
         m_sqlCeEngine = sqlCeEngine
@@ -63,7 +63,7 @@ Public Class LogDBAccess
     Public Shared Function GetLogAccess(ByVal ConnectionString As String, Optional ByVal rereadFile As Boolean = False) As LogDB
         Dim blnResult As Boolean = False
         Dim strMessage As String = String.Empty
-        If m_objLogAccess Is Nothing Or rereadFile Then
+        If m_objLogDB Is Nothing Or rereadFile Then
             Dim sqlCEEng As New System.Data.SqlServerCe.SqlCeEngine(ConnectionString)
             Dim strLogFilePath As String
 
@@ -85,15 +85,15 @@ Public Class LogDBAccess
                 End Try
 
                 If blnResult Then
-                    m_objLogAccess = New LogDB(ConnectionString)
+                    m_objLogDB = New LogDB(ConnectionString)
                 Else
                     Throw New Exception(strMessage)
                 End If
             Else
-                m_objLogAccess = New LogDB(ConnectionString)
+                m_objLogDB = New LogDB(ConnectionString)
             End If
         End If
-        Return m_objLogAccess
+        Return m_objLogDB
     End Function
 
 End Class
@@ -113,9 +113,9 @@ Public Class NewLogAccess
     Public Sub InsertRecord(ByVal syncLog As Interfaces.Data.ISyncLogs) Implements ILogAccess.InsertRecord
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
                 Sub()
-                    Using objQModelContainer = m_logDBProvider.GetLogDB
-                        objQModelContainer.SyncLogs.InsertOnSubmit(syncLog)
-                        objQModelContainer.SubmitChanges()
+                    Using objLogDB = m_logDBProvider.GetLogDB
+                        objLogDB.SyncLogs.InsertOnSubmit(syncLog)
+                        objLogDB.SubmitChanges()
                     End Using
                 End Sub)
     End Sub
@@ -127,16 +127,16 @@ Public Class NewLogAccess
     Public Sub DeleteFromStart(ByVal recordsCount As Int32) Implements ILogAccess.DeleteFromStart
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
                 Sub()
-                    Using objQModelContainer = m_logDBProvider.GetLogDB
-                        Dim objSyncLogs = From objItem In objQModelContainer.SyncLogs
+                    Using objLogDB = m_logDBProvider.GetLogDB
+                        Dim objSyncLogs = From objItem In objLogDB.SyncLogs
                                                 Order By objItem.SyncLogId Ascending
                                                 Take recordsCount
                         ' Count runs a separate query, and the loop then runs the query again.
                         If objSyncLogs.Count > 0 Then
                             For Each objSyncLog As SyncLogs In objSyncLogs
-                                objQModelContainer.SyncLogs.DeleteOnSubmit(objSyncLog)
+                                objLogDB.SyncLogs.DeleteOnSubmit(objSyncLog)
                             Next
-                            objQModelContainer.SubmitChanges()
+                            objLogDB.SubmitChanges()
                         End If
                     End Using
                 End Sub)
@@ -146,10 +146,10 @@ Public Class NewLogAccess
         Dim intResult As Integer
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
             Sub()
-                Using objQModelContainer = m_logDBProvider.GetLogDB
+                Using objLogDB = m_logDBProvider.GetLogDB
                     ' The value is captured inside the lambda and returned after the wait handle
                     ' is released.
-                    intResult = objQModelContainer.SyncLogs.Count
+                    intResult = objLogDB.SyncLogs.Count
                 End Using
             End Sub)
         Return intResult
@@ -160,18 +160,17 @@ Public Class NewLogAccess
 
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
            Sub()
-               Using objQModelContainer = m_logDBProvider.GetLogDB
-                   Dim objFrom = objQModelContainer.SyncLogsForReads
+               Using objLogDB = m_logDBProvider.GetLogDB
+                   Dim objFrom = objLogDB.SyncLogsForReads
                    Dim objWhere =
                    objFrom.Where(
                        Function(ByVal objSyncLog As SyncLogsForRead) _
                            objSyncLog.SyncApplicationId = applicationId)
                    ' ToList runs the query while the context is still open. A deferred query
                    ' enumerated after the Using block would hit a disposed context.
-                   Dim objResult = objWhere.Select(Function(ByVal objSyncLog As SyncLogsForRead) objSyncLog) _
+                   lstResultSyncLogs = objWhere.Select(Function(ByVal objSyncLog As SyncLogsForRead) objSyncLog) _
                                    .OrderBy(Function(ByVal objSyncLog As SyncLogsForRead) objSyncLog.SyncLogId) _
                                    .ToList()
-                   lstResultSyncLogs = objResult
                End Using
            End Sub)
         Return lstResultSyncLogs
@@ -181,11 +180,10 @@ Public Class NewLogAccess
         Dim lstResultSyncLogs As IEnumerable(Of ISyncLogsForRead) = Nothing
         Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(Interfaces.Constants.WaitReleaseType.Read, _
            Sub()
-               Using objQModelContainer = m_logDBProvider.GetLogDB
-                   Dim objResult = objQModelContainer.SyncLogsForReads _
+               Using objLogDB = m_logDBProvider.GetLogDB
+                   lstResultSyncLogs = objLogDB.SyncLogsForReads _
                                    .OrderBy(Function(ByVal objSyncLog As SyncLogsForRead) objSyncLog.SyncLogId) _
                                    .ToList()
-                   lstResultSyncLogs = objResult
                End Using
            End Sub)
         Return lstResultSyncLogs

@@ -35,7 +35,7 @@ Namespace Managers
                                                                      Where objSyncKeys.SyncApplicationId = applicationId And
                                                                        objSyncKeys.InternalPKValue = internalSyncKey
                                                                      Select objSyncKeys
-                                                         If childTypeId = -1 Then
+                                                         If childTypeId = Constants.ChildKeyType.NotAChild Then
                                                              ' -1 asks for the top-level row, whose ParentKeyId
                                                              ' is Nothing or 0, and any other value asks for a
                                                              ' child row of that ChildType. The result is Nothing
@@ -68,7 +68,7 @@ Namespace Managers
                                                           Dim syncs = From objSyncKeys In m_settingsDBProvider.GetSettingsDB.SyncKeys
                                                                       Where objSyncKeys.SyncApplicationId = applicationId And objSyncKeys.ExternalPKValue = externalSyncKey
                                                                       Select objSyncKeys
-                                                          If childTypeId = -1 Then
+                                                          If childTypeId = Constants.ChildKeyType.NotAChild Then
                                                               ' This is the same top-level or child split as in
                                                               ' GetExternalSyncKey, but matched on the external
                                                               ' key.
@@ -117,7 +117,7 @@ Namespace Managers
                                                       lstSyncKeys =
                                                          (From objSyncKey In m_settingsDBProvider.GetSettingsDB.SyncKeys
                                                           Where objSyncKey.SyncApplicationId = applicationId And objSyncKey.ParentKeyId <> 0 And
-                                                               objSyncKey.ChildType = 0
+                                                               objSyncKey.ChildType = Constants.ChildKeyType.Note
                                                           Select objSyncKey).OrderBy(Function(objSyncKey) objSyncKey.SyncKeyId).ToList
                                                   End Sub)
             Return lstSyncKeys
@@ -136,7 +136,7 @@ Namespace Managers
                                                       lstSyncKeys =
                                                          (From objSyncKey In m_settingsDBProvider.GetSettingsDB.SyncKeys
                                                           Where objSyncKey.SyncApplicationId = applicationId And objSyncKey.ParentKeyId <> 0 And
-                                                               objSyncKey.ChildType = 1
+                                                               objSyncKey.ChildType = Constants.ChildKeyType.Attachment
                                                           Select objSyncKey).OrderBy(Function(objSyncKey) objSyncKey.SyncKeyId).ToList
                                                   End Sub)
             Return lstSyncKeys
@@ -231,7 +231,7 @@ Namespace Managers
                                                       ' mean no parent. The query above also requires
                                                       ' ChildType = keyType, so such rows are only found
                                                       ' if they were stored with ChildType -1.
-                                                      If keyType = -1 Then
+                                                      If keyType = Constants.ChildKeyType.NotAChild Then
                                                           objSyncKey = objSyncKey.Where(Function(x) Not x.ParentKeyId.HasValue OrElse x.ParentKeyId.Value = 0)
                                                       Else
                                                           ' When keyType is not -1, parentKeyId must have a

@@ -82,21 +82,21 @@ Public Module ServiceSettingManager
             mergedPeriods.Add(objSettingInfo.Times.First)
         End If
         If objSettingInfo.Times.Count > 1 Then
-            Dim nextPeriod As Period
+            Dim lastMergedPeriod As Period
             Dim mergedPeriod As Period
             For Each currentPeriod As Period In objSettingInfo.Times.GetRange(1, objSettingInfo.Times.Count - 1)
                 ' All items in "mergedPeriods" are sorted ascending. So we can compare only the last
                 ' item in "mergedPeriods" with a new "currentPeriod" because all previous items will pass
                 ' the intersection test. In case the new "currentPeriod" intersects with the last item in
                 ' "mergedPeriods" so it will intersect with all previous items.
-                nextPeriod = mergedPeriods.Last
+                lastMergedPeriod = mergedPeriods.Last
                 ' Touching periods count as overlapping: 08:00 AM–10:00 AM and 10:00 AM–11:00 AM
                 ' become 08:00 AM–11:00 AM.
-                If IntersecPeriods(nextPeriod, currentPeriod) Then
+                If IntersecPeriods(lastMergedPeriod, currentPeriod) Then
                     ' The last entry is replaced, so later periods are tested against the widened
                     ' range.
                     mergedPeriods.RemoveAt(mergedPeriods.Count - 1)
-                    mergedPeriod = MergePeriods(nextPeriod, currentPeriod)
+                    mergedPeriod = MergePeriods(lastMergedPeriod, currentPeriod)
                     mergedPeriods.Add(mergedPeriod)
                 Else
                     mergedPeriods.Add(currentPeriod)
@@ -214,15 +214,12 @@ Public Class ServiceSettingsInfo
                 arPeriodIndexes.Add(Me.Times.IndexOf(period))
                 Dim firstPeriodofDay As New Period
                 Dim secondPeriodOfDay As New Period
-                Dim tmp As String
                 With firstPeriodofDay
                     .StartTime = period.StartTime
-                    tmp = "11:59 PM"
-                    .EndTime = tmp
+                    .EndTime = "11:59 PM"
                 End With
                 With secondPeriodOfDay
-                    tmp = "12:00 AM"
-                    .StartTime = tmp
+                    .StartTime = "12:00 AM"
                     .EndTime = period.EndTime
                 End With
                 arSplitPeriods.Add(firstPeriodofDay)

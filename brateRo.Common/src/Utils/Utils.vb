@@ -38,20 +38,16 @@ Public Class Utils
     End Property
 
     Public Shared Function GetDefaultExtension(mimeType As String) As String
-        Dim result As String
-
         Dim regkey As RegistryKey
         Dim mimeValue As Object
 
         ' Unknown content types have no subkey, so regkey is Nothing and the result is an empty
         ' string.
-        regkey = Registry.ClassesRoot.OpenSubKey(Convert.ToString("MIME\Database\Content Type\") & mimeType, False)
+        regkey = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\" & mimeType, False)
 
         mimeValue = regkey?.GetValue("Extension", Nothing)
 
-        result = If(mimeValue IsNot Nothing, mimeValue.ToString(), String.Empty)
-
-        Return result
+        Return If(mimeValue IsNot Nothing, mimeValue.ToString(), String.Empty)
     End Function
 
     Public Shared Function GetConnectionString(RelativePathToDataBase As String) As String
@@ -167,15 +163,15 @@ Public Class Utils
     End Function
 
     Private Shared Function GetSecurityWithAdminAccessRule() As System.Security.AccessControl.EventWaitHandleSecurity
-        Dim allowEveryoneRule As EventWaitHandleAccessRule
+        Dim allowAdministratorsRule As EventWaitHandleAccessRule
         Dim securitySettings As EventWaitHandleSecurity = New EventWaitHandleSecurity()
 
         ' Grants full control to the built-in Administrators group only; the security is applied
         ' only when the event is newly created.
-        allowEveryoneRule = New EventWaitHandleAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Nothing),
+        allowAdministratorsRule = New EventWaitHandleAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Nothing),
                                                           EventWaitHandleRights.FullControl,
                                                           AccessControlType.Allow)
-        securitySettings.AddAccessRule(allowEveryoneRule)
+        securitySettings.AddAccessRule(allowAdministratorsRule)
 
         Return securitySettings
     End Function
