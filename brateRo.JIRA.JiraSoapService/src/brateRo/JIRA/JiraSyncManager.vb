@@ -265,7 +265,8 @@ Public Class JiraSyncManager
             ' example above, 5 picks B, then 3 picks A.
             Dim node As JiraWorkflowNodes = (From arcFromJira In m_arrJiraWorkflowNodes
                                              Where arcFromJira.EndStatusId = currentStatus _
-                                                   And visitedStatuses(arcFromJira.StartStatusId) = visitedStatuses(currentStatus) - 1).First
+                                                   AndAlso visitedStatuses.ContainsKey(arcFromJira.StartStatusId) _
+                                                   AndAlso visitedStatuses(arcFromJira.StartStatusId) = visitedStatuses(currentStatus) - 1).First
             actions.Add(node.ArcId)
             Dim arcName = node.ArcName
             currentStatus = node.StartStatusId
@@ -419,7 +420,7 @@ Public Class JiraSyncManager
 
             Catch ex As Exception
                 m_objLogManager.WriteMessageToLog(ex.Message, strLogOperation, "Failure")
-                If currentName <> String.Empty Then
+                If currentName <> String.Empty AndAlso GetType(RemoteIssue).GetProperty(currentName, BindingFlags.IgnoreCase Or BindingFlags.Public Or BindingFlags.Instance) IsNot Nothing Then
                     SetRemoteIssuePropertyValue(remoteIssue, currentName, Nothing)
                 End If
             End Try
@@ -1208,7 +1209,7 @@ Public Class JiraSyncManager
     Public Function AddNote(parentEntity As ISyncObject, ByVal noteObj As ISyncObject) As String
         Dim strBody As String = noteObj.GetFieldValue("Description")
         Dim strKey As String = parentEntity.GetFieldValue("key")
-        If Not String.IsNullOrEmpty(strBody) OrElse Not String.IsNullOrEmpty(strKey) Then
+        If Not String.IsNullOrEmpty(strBody) AndAlso Not String.IsNullOrEmpty(strKey) Then
             Dim commentRemoteItem As New RemoteComment
             commentRemoteItem.body = strBody
             m_objJiraService.addComment(m_strJiraToken, strKey, commentRemoteItem)
@@ -1228,7 +1229,7 @@ Public Class JiraSyncManager
     Public Function UpdateNote(source As ISyncObject, ByVal receiver As ISyncObject) As ISyncObject
         Dim strId As String = receiver.SyncObjectId
         Dim strBody As String = source.GetFieldValue("Description")
-        If Not String.IsNullOrEmpty(strBody) OrElse Not String.IsNullOrEmpty(strId) Then
+        If Not String.IsNullOrEmpty(strBody) AndAlso Not String.IsNullOrEmpty(strId) Then
             Dim commentRemoteItem As RemoteComment
             Try
                 commentRemoteItem = m_objJiraService.getComment(m_strJiraToken, strId)
@@ -1254,9 +1255,9 @@ Public Class JiraSyncManager
         ' password, encoded as ISO-8859-1 before Base64.
         Dim authInfo As String = Convert.ToBase64String(Encoding.GetEncoding("ISO-8859-1").GetBytes(m_strJiraLogin + ":" + m_strJiraPassword))
         Dim uri As New Uri(m_objJiraService.Url)
-        ' The REST URL is built from the scheme and host of the SOAP service URL, with
+        ' The REST URL is built from the scheme, host and port of the SOAP service URL, with
         ' entity.SyncObjectId as the issue part.
-        Dim url As String = String.Format("{0}://{1}/rest/api/2/issue/{2}/comment/{3}", uri.Scheme, uri.Host, entity.SyncObjectId, note.SyncObjectId)
+        Dim url As String = String.Format("{0}://{1}/rest/api/2/issue/{2}/comment/{3}", uri.Scheme, uri.Authority, entity.SyncObjectId, note.SyncObjectId)
         Dim req As HttpWebRequest = DirectCast(WebRequest.Create(url), HttpWebRequest)
         req.Method = "DELETE"
         req.ContentType = "application/json"
