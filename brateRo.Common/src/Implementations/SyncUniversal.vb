@@ -51,7 +51,7 @@ Namespace Implementations
                                                    ByVal knownConflicts As List(Of ISyncUpdatedInfo)) As List(Of ISyncUpdatedInfo) Implements ISyncUniversal.ProcessSyncReturnConfilcts
 
             '--------------------- NEW SYNCHRONIZATION CODE BEGIN ---------------------
-            Dim waitHandle As New EventWaitHandle(True, EventResetMode.AutoReset, My.Resources.WaitRecordSyncEnd)
+            Using waitHandle As New EventWaitHandle(True, EventResetMode.AutoReset, My.Resources.WaitRecordSyncEnd)
             Dim collUpdatedItems As New List(Of ISyncUpdatedInfo)
             Dim syncedItemIds As New Dictionary(Of String, String)
 
@@ -125,6 +125,7 @@ Namespace Implementations
                         Else
                             strResultMessage = String.Format("{0} {1}{2}{3}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), ex.Message, Environment.NewLine, IIf(strSynchronizationDirection = "ToInternal", "If you use the 'Both' syncronization direction, this issue will be fixed automatically during the next synchronization. If you use other direction types, remove the corresponding JIRA item manually.", "If you use the 'Both' syncronization direction, this issue will be fixed automatically during the next synchronization. If you use other direction types, remove the corresponding ALM/QAComplete item manually."))
                         End If
+                        strResultStatus = "Failure"
                         m_logManager.WriteToLog(strResultMessage, "Update", strResultStatus, IIf(strSynchronizationDirection = "ToInternal", strItemId, strCurrentItemId), IIf(strSynchronizationDirection = "ToInternal", strCurrentItemId, strItemId))
                         Continue For
                     End Try
@@ -140,7 +141,7 @@ Namespace Implementations
                 End Try
 
                 If objSyncObjectItem Is Nothing Then
-                    Return knownConflicts
+                    Continue For
                 Else
                     waitHandle.Reset()
                     Try
@@ -256,8 +257,10 @@ Namespace Implementations
                                 strResultMessage = String.Format("{0} {1}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), "A note was successfully added.")
                                 m_logManager.WriteToLog(strResultMessage, "Add", "Success", IIf(strSynchronizationDirection = "ToInternal", strNoteId, sourceNote.SyncObjectId), IIf(strSynchronizationDirection = "ToInternal", sourceNote.SyncObjectId, strNoteId))
                             Catch ex As Exception
-                                ' nothing to do really
+                                ' Log the failure
                                 strResultStatus = "Failure"
+                                strResultMessage = String.Format("{0} {1}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), ex.Message)
+                                m_logManager.WriteToLog(strResultMessage, "Add", "Failure", IIf(strSynchronizationDirection = "ToInternal", strNoteId, sourceNote.SyncObjectId), IIf(strSynchronizationDirection = "ToInternal", sourceNote.SyncObjectId, strNoteId))
                             End Try
                             Continue For
                         End If
@@ -276,8 +279,10 @@ Namespace Implementations
                                 End If
                             End If
                         Catch ex As Exception
-                            ' Nothing need to be done
+                            ' Log the failure
                             strResultStatus = "Failure" ' Set result to failure so do not update date process info
+                            strResultMessage = String.Format("{0} {1}", IIf(strSynchronizationDirection = "ToInternal", "[JIRA -> ZALNETIA]", "[ZALNETIA -> JIRA]"), ex.Message)
+                            m_logManager.WriteToLog(strResultMessage, "Update", "Failure", IIf(strSynchronizationDirection = "ToInternal", strNoteId, sourceNote.SyncObjectId), IIf(strSynchronizationDirection = "ToInternal", sourceNote.SyncObjectId, strNoteId))
                         End Try
 
                     Next
@@ -321,7 +326,7 @@ Namespace Implementations
                                         attachmentUri.Scheme = Uri.UriSchemeFtp) Then
 
                                     ' JIRA Link Attachment
-                                    Dim webClient As New WebClient
+                                    Using webClient As New WebClient
                                     attachmentData = webClient.DownloadData(attachmentUri.AbsoluteUri)
 
                                     Dim contentDisposition As String = webClient.ResponseHeaders.Item("content-disposition")
@@ -360,6 +365,7 @@ Namespace Implementations
                                             Continue For
                                         End If
                                     End If
+                                    End Using
 
                                 Else
                                     attachmentData = sourceManager.GetAttachmentData(sourceAttachment)
@@ -451,6 +457,7 @@ Namespace Implementations
             Next
 
             Return collUpdatedItems
+            End Using
             '--------------------- NEW SYNCHRONIZATION CODE END ---------------------
 
         End Function
