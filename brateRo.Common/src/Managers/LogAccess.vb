@@ -76,9 +76,9 @@ Namespace Managers
 
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Log, m_objWaitForLogRelease,
                 Sub()
-                    ' This only builds a deferred query. It is executed by ToList after
+                    ' The query is executed by ToList before
                     ' ActionWithEventWaitHandle returns.
-                    objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Where objSyncLog.SyncApplicationId = applicationId Select objSyncLog Order By objSyncLog.SyncLogId)
+                    objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Where objSyncLog.SyncApplicationId = applicationId Select objSyncLog Order By objSyncLog.SyncLogId).ToList
                 End Sub)
 
             Return objSyncLogs.ToList
@@ -89,8 +89,8 @@ Namespace Managers
 
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Log, m_objWaitForLogRelease,
                 Sub()
-                    ' Deferred as well. The rows are read at ToList.
-                    objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Select objSyncLog Order By objSyncLog.SyncLogId)
+                    ' The rows are read at ToList, here as well.
+                    objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Select objSyncLog Order By objSyncLog.SyncLogId).ToList
                 End Sub)
 
             Return objSyncLogs.ToList
