@@ -411,11 +411,11 @@ Namespace Managers
                     ' Set date fields.
                     Dim currentDate As Date = Date.Now()
 
-                    syncMappingItem.DateCreated = currentDate
-                    syncMappingItem.DateUpdated = currentDate
+                    typedMappingItem.DateCreated = currentDate
+                    typedMappingItem.DateUpdated = currentDate
 
                     ' Make sure we don't get an error of null type value for this.
-                    syncMappingItem.ExternalFieldType = syncMappingItem.FieldType
+                    typedMappingItem.ExternalFieldType = typedMappingItem.FieldType
 
                     ' Add to Settings Table.
                     m_settingsDBProvider.GetSettingsDB.SyncMappings.InsertOnSubmit(typedMappingItem)
@@ -665,7 +665,10 @@ Namespace Managers
                             syncApplicationItem.DateUpdated = Date.Now()
 
                             ' Update fields.
-                            application = typedApplication
+                            application.DateUpdated = syncApplicationItem.DateUpdated
+                            application.Description = typedApplication.Description
+                            application.IsActive = typedApplication.IsActive
+                            application.Name = typedApplication.Name
 
                         Next
 
