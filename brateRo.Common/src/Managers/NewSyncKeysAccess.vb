@@ -272,6 +272,7 @@ Namespace Managers
                                                                            objSyncKeys.ParentKeyId = parentKeyId) _
                                                                   And
                                                                   objSyncKeys.ChildType = keyType)
+                                                      objSyncKey = objSyncKey.ToList
 
                                                       ' Changes are submitted only when something matched.
                                                       ' With no match, nothing is deleted and an empty
