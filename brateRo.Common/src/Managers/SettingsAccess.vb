@@ -108,17 +108,17 @@ Namespace Managers
                                                          syncApps = (From objApplication As Data.SyncApplications In m_objSettingAccess.SyncApplications _
                                                                          Where objApplication.IsActive = My.Resources.YesChar _
                                                                          Select objApplication _
-                                                                     ).OrderBy(Function(objApplication) objApplication.SyncApplicationId)
+                                                                     ).OrderBy(Function(objApplication) objApplication.SyncApplicationId).ToList
                                                      Else
                                                          syncApps = (From objApplication As Data.SyncApplications In m_objSettingAccess.SyncApplications _
                                                                          Select objApplication _
-                                                                     ).OrderBy(Function(objApplication) objApplication.SyncApplicationId)
+                                                                     ).OrderBy(Function(objApplication) objApplication.SyncApplicationId).ToList
 
                                                      End If
                                                  End Sub)
 
-            ' LINQ to SQL queries are deferred, so the read against the context happens at this
-            ' ToList. The caller gets a list sorted by SyncApplicationId.
+            ' The read against the context happens at the ToList inside the helper call above.
+            ' The caller gets a list sorted by SyncApplicationId.
             Return syncApps.ToList
 
         End Function
