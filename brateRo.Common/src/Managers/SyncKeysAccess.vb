@@ -135,9 +135,12 @@ Namespace Managers
             objSyncKey.SyncApplicationId = applicationId
             objSyncKey.DateCreated = currentDateTime
             objSyncKey.DateUpdated = currentDateTime
-            ' CInt throws when parentKeyId is not a number, and the pair is then never inserted. A
-            ' record pair and a note pair are told apart only by this parent key.
-            objSyncKey.ParentKeyId = CInt(parentKeyId)
+            ' An empty parentKeyId leaves the pair without a parent. CInt throws when it is not a
+            ' number, and the pair is then never inserted. A record pair and a note pair are told
+            ' apart only by this parent key.
+            If Not String.IsNullOrEmpty(parentKeyId) Then
+                objSyncKey.ParentKeyId = CInt(parentKeyId)
+            End If
 
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.[Settings], m_objWaitForSettingsRelease, Sub()
 
@@ -185,7 +188,7 @@ Namespace Managers
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.[Settings], m_objWaitForSettingsRelease, Sub()
 
                                                                                                                        objSyncKeys = (From objSyncKeys1 In m_objSettingAccess.SyncKeys
-                                                                                                                                      Where objSyncKeys1.SyncApplicationId = applicationId And objSyncKeys1.InternalPKValue = internalPKValue And objSyncKeys1.ExternalPKValue = externalPKValue)
+                                                                                                                                      Where objSyncKeys1.SyncApplicationId = applicationId And objSyncKeys1.InternalPKValue = internalPKValue And objSyncKeys1.ExternalPKValue = externalPKValue).ToList()
 
                                                                                                                        If objSyncKeys.Count > 0 Then
 
@@ -210,7 +213,7 @@ Namespace Managers
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.[Settings], m_objWaitForSettingsRelease, Sub()
 
                                                                                                                        objSyncKeys = (From objSyncKeys1 In m_objSettingAccess.SyncKeys
-                                                                                                                                      Where objSyncKeys1.SyncApplicationId = applicationId And objSyncKeys1.InternalPKValue = internalPkValue And objSyncKeys1.ExternalPKValue = externalPkValue And objSyncKeys1.ParentKeyId = CType(parentKeyId, Double))
+                                                                                                                                      Where objSyncKeys1.SyncApplicationId = applicationId And objSyncKeys1.InternalPKValue = internalPkValue And objSyncKeys1.ExternalPKValue = externalPkValue And objSyncKeys1.ParentKeyId = CType(parentKeyId, Double)).ToList()
 
                                                                                                                        If objSyncKeys.Count > 0 Then
 
