@@ -20,7 +20,7 @@ Public Module ServiceSettingManager
         Try
             ' A missing file is rethrown with only the path and no inner exception; every other
             ' failure is wrapped with its message.
-            fs = New FileStream(pathToSettingsFile, FileMode.Open)
+            fs = New FileStream(pathToSettingsFile, FileMode.Open, FileAccess.Read)
             Dim serializer As New XmlSerializer(GetType(ServiceSettingsInfo))
             setting = CType(serializer.Deserialize(fs), ServiceSettingsInfo)
             Return setting
@@ -149,12 +149,12 @@ Public Module ServiceSettingManager
     Private Function ChangeTimeFormat(ByVal time As String) As String
         ' Hours 0–12 and minutes 0–59, each with an optional leading zero, one whitespace, then AM
         ' or PM.
-        With New Regex("^((0?\d)|(1[0-2])):((0?\d)|([1-5]\d))\s([AP]M)$")
+        With New Regex("^((0?\d)|(1[0-2])):((0?\d)|([1-5]\d))\s([AP]M)$", RegexOptions.IgnoreCase)
             Dim timeParts = .Match(time)
             If timeParts.Success Then
                 ' Groups 1, 4 and 7 are hour, minute and AM/PM; adding parentheses shifts them.
                 ' Example: "8:5 PM" becomes "08:05 PM".
-                Return String.Format("{0:00}:{1:00} {2}", Integer.Parse(timeParts.Groups(1).Value), Integer.Parse(timeParts.Groups(4).Value), timeParts.Groups(7).Value)
+                Return String.Format("{0:00}:{1:00} {2}", Integer.Parse(timeParts.Groups(1).Value), Integer.Parse(timeParts.Groups(4).Value), timeParts.Groups(7).Value.ToUpperInvariant())
             Else
                 ' Values that do not match are returned unchanged.
                 Return time
