@@ -46,6 +46,7 @@ Public Class Utils
         regkey = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\" & mimeType, False)
 
         mimeValue = regkey?.GetValue("Extension", Nothing)
+        regkey?.Close()
 
         Return If(mimeValue IsNot Nothing, mimeValue.ToString(), String.Empty)
     End Function
@@ -113,7 +114,7 @@ Public Class Utils
             Throw New Exception(String.Format("Cannot load the assembly '{0}'. {1} {2}", ImplementationAssembly, ex.Message, ex.InnerException?.Message))
         End Try
         Try
-            objType = asm.GetType(ImplementationClass)
+            objType = asm.GetType(ImplementationClass, True)
         Catch ex As Exception
             Throw New Exception(String.Format("Cannot load the class '{0}'. {1} {2}", ImplementationClass, ex.Message, ex.InnerException?.Message))
         End Try
@@ -207,6 +208,7 @@ Public Class Utils
         Finally
             If evtHandle IsNot Nothing Then
                 evtHandle.Set()              'others will continue
+                evtHandle.Dispose()
             End If
         End Try
     End Sub
@@ -222,7 +224,7 @@ Public Class Utils
 
         messageFault = exception.CreateMessageFault()
         ' Prefers the detail's Text attribute, then the whole detail XML, then the fault actor.
-        xAttr = messageFault.GetDetail(Of XElement).Attribute("Text")
+        xAttr = If(messageFault.HasDetail, messageFault.GetDetail(Of XElement).Attribute("Text"), Nothing)
 
         If xAttr IsNot Nothing Then
             Return xAttr.Value
