@@ -49,12 +49,12 @@ Public Module CommonUtils
         Return m_Value
       End Get
       Set(value As Object)
-        ' Only strings are kept, so any other value reads back as Nothing.
-        m_Value = TryCast(value, String)
+        ' The value is kept as given, whatever its type.
+        m_Value = value
       End Set
     End Property
 
-    Private m_Value As String
+    Private m_Value As Object
 
     Public Overrides Function ToString() As String
       Return Text
