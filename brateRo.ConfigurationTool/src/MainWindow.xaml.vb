@@ -48,6 +48,9 @@ Public Class MainWindow
         Catch e2 As ServiceUtils.ServiceAlreadyStartedException
             RunServiceButton.IsEnabled = False
             StopServiceButton.IsEnabled = True
+            ManageAppButton.IsEnabled = False
+            ServiceSettingsButton.IsEnabled = False
+            ActionsButton.IsEnabled = False
             MessageBox.Show("The service is already running.", My.Resources.MainWindowTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         Catch e3 As ServiceUtils.ServiceTimeOutException
             RunServiceButton.IsEnabled = True
@@ -83,9 +86,10 @@ Public Class MainWindow
             StopServiceButton.IsEnabled = False
             ManageAppButton.IsEnabled = True
             ServiceSettingsButton.IsEnabled = True
-            If ApplicationComboBox.Items.Count = 0 Then
+            If ApplicationComboBox.Items.Count > 0 Then
                 FilterLog()
             End If
+            ActionsButton.IsEnabled = ApplicationComboBox.SelectedIndex >= 0
             MessageBox.Show("The service is already stopped.", My.Resources.MainWindowTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         Catch e3 As ServiceUtils.ServiceTimeOutException
             StopServiceButton.IsEnabled = True
@@ -273,7 +277,7 @@ Public Class MainWindow
 
             If changableApplication IsNot Nothing Then
                 dgdSyncLog.ItemsSource = From c In _applicationSettingsData.SyncLogs
-                                         Where (c.SyncApplicationId.Value = changableApplication.SyncApplicationId) And (c.DateCreated > BeginDate) And (c.DateCreated < EndDate)
+                                         Where (c.SyncApplicationId.HasValue AndAlso c.SyncApplicationId.Value = changableApplication.SyncApplicationId) And (c.DateCreated > BeginDate) And (c.DateCreated < EndDate)
                                          Order By c.DateCreated Descending
                                          Select c
             End If
@@ -325,7 +329,7 @@ Public Class MainWindow
         If Not curApplication Is Nothing Then
             ' The export always covers every log entry of the application and ignores the current
             ' filter.
-            Dim logList As List(Of ISyncLogsForRead) = (From c In _applicationSettingsData.SyncLogs Where (c.SyncApplicationId.Value = curApplication.SyncApplicationId)).ToList()
+            Dim logList As List(Of ISyncLogsForRead) = (From c In _applicationSettingsData.SyncLogs Where (c.SyncApplicationId.HasValue AndAlso c.SyncApplicationId.Value = curApplication.SyncApplicationId)).ToList()
             If Not logList Is Nothing Then
                 Dim sb As New StringBuilder()
                 For Each logItem As ISyncLogsForRead In logList
@@ -529,6 +533,8 @@ Public Class MainWindow
         Catch ex As Exception
             Me.Dispatcher.BeginInvoke(CType(Sub()
                                                 BusyIndicator.IsBusy = False
+                                                MessageBox.Show("Unable to run synchronization. " & ex.Message,
+                                                                            My.Resources.MainWindowTitle, MessageBoxButton.OK, MessageBoxImage.Error)
                                             End Sub, [Delegate]))
         End Try
     End Sub
