@@ -35,7 +35,7 @@ Public Class ValidationMessages
     Public Const TimeIntervalFormatError As String =
         "Please specify an interval."
     Public Const TimePeriodsEmpty As String =
-        "No periods are specified./nThe default settings will be used."
+        "No periods are specified." & vbCrLf & "The default settings will be used."
     Public Const InvalidConnectionData As String =
         "Unable to view mapping settings. Specify connection properties first."
     Public Const CheckConnectionTrue As String =
