@@ -136,7 +136,7 @@ Public Class ServiceSettingsForm
 	Private Sub dgdTimeIntervalSettings_PreviewKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgdTimeIntervalSettings.PreviewKeyDown
 		' Delete is ignored while a cell is being edited, so the key edits text there instead
 		' of removing a row.
-		If e.Key = Key.Delete And m_blnEditing = False Then
+		If e.Key = Key.Delete And m_blnEditing = False AndAlso dgdTimeIntervalSettings.SelectedCells.Count > 0 Then
 			Dim cellItem As DataGridCellInfo = dgdTimeIntervalSettings.SelectedCells(0)
 			' The new-item placeholder is not in the collection, so it is never offered for
 			' deletion.
@@ -281,13 +281,8 @@ Public Class ServiceSettingsForm
 
 		Dim userSettingsPath = m_serviceSettingManager.DefaultPath()
 
-		' Save errors are shown here and not rethrown, so the OK handler still closes the
-		' window when nothing was merged.
-		Try
-			m_serviceSettingManager.SaveSetting(userSettingsPath, resultSettings)
-		Catch ex As Exception
-			MessageBox.Show(ex.Message, My.Resources.MainWindowTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
-		End Try
+		' Save errors reach the OK handler, which shows them and keeps the window open.
+		m_serviceSettingManager.SaveSetting(userSettingsPath, resultSettings)
 	End Sub
 
 	Public Function ValidateForm() As Boolean
@@ -299,9 +294,9 @@ Public Class ServiceSettingsForm
 			Throw New Exception("Please specify an interval.")
 		End If
 
-		' With no rows at all the defaults are put into the form and an exception is thrown,
-		' so the user sees them and must press OK again.
-		If Me.m_periodCollection.Count = 0 Then
+		' With no rows other than blank ones the defaults are put into the form and an
+		' exception is thrown, so the user sees them and must press OK again.
+		If Not Me.m_periodCollection.Any(Function(item) Not (String.IsNullOrEmpty(item.StartTime) AndAlso String.IsNullOrEmpty(item.EndTime))) Then
 			Me.FillFormDefaultValues()
 			Throw New Exception("No periods are specified." & vbCrLf & "The default settings will be used.")
 		End If
