@@ -25,6 +25,7 @@ Public Class ServiceUtils
             ' happen, so a missing service fails here and becomes ServiceNotFoundException.
             Dim sn As String = sc.ServiceName
         Catch ex As Exception
+            If sc IsNot Nothing Then sc.Dispose()
             Throw New ServiceNotFoundException(String.Format("The service '{0}' was not found.", My.Resources.ServiceName), ex)
         End Try
 
@@ -91,61 +92,64 @@ Public Class ServiceUtils
 
     Public Sub StopService() Implements IServiceUtils.StopService
         Dim timeout As TimeSpan = New TimeSpan(0, 0, 5)
-        Dim sc As ServiceController = GetServiceObject()
-        Try
-            ' Gives a service that is still starting up to 5 seconds to reach Running before the
-            ' command is sent. After a timeout, only a Stopped service is an error; any other
-            ' state still gets the command.
-            sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
-        Catch ex As TimeoutException
-            If sc.Status = ServiceControllerStatus.Stopped Then
-                Throw New ServiceAlreadyStoppedException()
-            End If
-        End Try
-        ' This asks the service to end its sync and stop on its own, unlike ForceStopService. The
-        ' wait below expects the service to reach Stopped after this command.
-        sc.ExecuteCommand(ServiceCommands.EndSync)
-        Try
-            ' No timeout is given here, so this waits with no time limit.
-            sc.WaitForStatus(ServiceControllerStatus.Stopped)
-        Catch ex As TimeoutException
-            Throw New ServiceTimeOutException()
-        End Try
+        Using sc As ServiceController = GetServiceObject()
+            Try
+                ' Gives a service that is still starting up to 5 seconds to reach Running before the
+                ' command is sent. After a timeout, only a Stopped service is an error; any other
+                ' state still gets the command.
+                sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
+            Catch ex As TimeoutException
+                If sc.Status = ServiceControllerStatus.Stopped Then
+                    Throw New ServiceAlreadyStoppedException()
+                End If
+            End Try
+            ' This asks the service to end its sync and stop on its own, unlike ForceStopService. The
+            ' wait below expects the service to reach Stopped after this command.
+            sc.ExecuteCommand(ServiceCommands.EndSync)
+            Try
+                ' No timeout is given here, so this waits with no time limit.
+                sc.WaitForStatus(ServiceControllerStatus.Stopped)
+            Catch ex As TimeoutException
+                Throw New ServiceTimeOutException()
+            End Try
+        End Using
     End Sub
 
     Public Sub ForceStopService() Implements IServiceUtils.ForceStopService
         Dim timeout As TimeSpan = New TimeSpan(0, 0, 5)
-        Dim sc As ServiceController = GetServiceObject()
-        Try
-            sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
-        Catch ex As TimeoutException
-            If sc.Status = ServiceControllerStatus.Stopped Then
-                Throw New ServiceAlreadyStoppedException()
-            End If
-        End Try
-        ' Stops the service directly, without sending EndSync first.
-        sc.[Stop]()
-        sc.WaitForStatus(ServiceControllerStatus.Stopped)
+        Using sc As ServiceController = GetServiceObject()
+            Try
+                sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
+            Catch ex As TimeoutException
+                If sc.Status = ServiceControllerStatus.Stopped Then
+                    Throw New ServiceAlreadyStoppedException()
+                End If
+            End Try
+            ' Stops the service directly, without sending EndSync first.
+            sc.[Stop]()
+            sc.WaitForStatus(ServiceControllerStatus.Stopped)
+        End Using
     End Sub
 
     Public Sub StartService() Implements IServiceUtils.StartService
         ' The same 50 seconds is used for both waits: first for a pending stop to finish, then for
         ' the start to complete.
         Dim timeout As TimeSpan = New TimeSpan(0, 0, 50)
-        Dim sc As ServiceController = GetServiceObject()
-        Try
-            sc.WaitForStatus(ServiceControllerStatus.Stopped, timeout)
-        Catch ex As TimeoutException
-            If sc.Status = ServiceControllerStatus.Running Then
-                Throw New ServiceAlreadyStartedException()
-            End If
-        End Try
-        sc.Start()
-        Try
-            sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
-        Catch ex As TimeoutException
-            Throw New ServiceTimeOutException()
-        End Try
+        Using sc As ServiceController = GetServiceObject()
+            Try
+                sc.WaitForStatus(ServiceControllerStatus.Stopped, timeout)
+            Catch ex As TimeoutException
+                If sc.Status = ServiceControllerStatus.Running Then
+                    Throw New ServiceAlreadyStartedException()
+                End If
+            End Try
+            sc.Start()
+            Try
+                sc.WaitForStatus(ServiceControllerStatus.Running, timeout)
+            Catch ex As TimeoutException
+                Throw New ServiceTimeOutException()
+            End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -159,11 +163,13 @@ Public Class ServiceUtils
         Catch ex As Exception
             Return False
         End Try
-        If sc.Status = ServiceControllerStatus.Running Then
-            Return True
-        Else
-            Return False
-        End If
+        Using sc
+            If sc.Status = ServiceControllerStatus.Running Then
+                Return True
+            Else
+                Return False
+            End If
+        End Using
 
     End Function
 
@@ -176,11 +182,13 @@ Public Class ServiceUtils
             Return False
         End Try
 
-        If sc.Status = ServiceControllerStatus.Stopped Then
-            Return True
-        Else
-            Return False
-        End If
+        Using sc
+            If sc.Status = ServiceControllerStatus.Stopped Then
+                Return True
+            Else
+                Return False
+            End If
+        End Using
 
     End Function
 
