@@ -160,7 +160,8 @@ Partial Public Class SyncManagerWindow
 
     Private Sub AppActive_CheckBox(sender As Object, e As EventArgs)
         Dim cb = TryCast(sender, Controls.CheckBox)
-        Dim selectedApp = TryCast(DgdSynchronizations.SelectedItem, SyncApplications)
+        Dim selectedApp = TryCast(cb.DataContext, SyncApplications)
+        If selectedApp Is Nothing Then Return
         ' One handler serves both Checked and Unchecked. The flag is stored as "Y" or "N" and
         ' saved immediately.
         selectedApp.IsActive = CStr(IIf(cb.IsChecked.Value, "Y", "N"))
