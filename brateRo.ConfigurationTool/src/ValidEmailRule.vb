@@ -8,7 +8,7 @@ Public Class ValidEmailRule
     Public Overrides Function Validate(value As Object, cultureInfo As System.Globalization.CultureInfo) As System.Windows.Controls.ValidationResult
         Dim input As String = TryCast(CommonUtils.GetBoundValue(value), String)
 
-        Dim match As Boolean = Regex.IsMatch(input, "^(?:[\w]+(?:['\-_\+]+[\w]+)*)(?:\.[\w]+(?:['\-_]+[\w]+)*)*@(?:[^-\W_](?:(?!_)[\w\-])*\.){1,5}(?:[A-Za-z]){2,10}$")
+        Dim match As Boolean = input IsNot Nothing AndAlso Regex.IsMatch(input, "^(?:[\w]+(?:['\-_\+]+[\w]+)*)(?:\.[\w]+(?:['\-_]+[\w]+)*)*@(?:[^-\W_](?:(?!_)[\w\-])*\.){1,5}(?:[A-Za-z]){2,10}$")
 
         ' Empty passes. The length is checked before the pattern, so an overlong address gets the
         ' length message. The domain needs one to five dotted parts before a final part of 2 to 10
