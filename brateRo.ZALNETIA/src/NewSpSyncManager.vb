@@ -268,9 +268,9 @@ Public Class NewSpSyncManager
             If [String].Equals(attachmentColumnInfo.Name, m_strDateUpdatedFieldName, StringComparison.InvariantCultureIgnoreCase) Then
                 value = ParseFieldValueByTypeToSyncObject(fieldName, value, "DateTime")
             End If
-            ' TryCast keeps only String values, namely the converted update-date and String
-            ' properties. Integer and other non-string properties are stored as Nothing.
-            syncObject.SetFieldValue(fieldName, TryCast(value, String))
+            ' Non-null values are stored through ToString, including integer properties such
+            ' as ids and sizes; Nothing stays Nothing.
+            syncObject.SetFieldValue(fieldName, If(value IsNot Nothing, value.ToString(), Nothing))
         Next
 
         Return syncObject
@@ -386,8 +386,8 @@ Public Class NewSpSyncManager
     End Sub
 
     Public Overloads Sub Initialize(ByVal appId As Integer, ByVal tempUrl As String, ByVal project As String, ByVal entityName As String) Implements IQACSyncManager.Initialize
-        ' Runs once per instance: later calls return at once, even with other arguments. The
-        ' second stage resets m_objService on failure so a later call tries again.
+        ' Runs once per instance: later calls return at once, even with other arguments. Both
+        ' stages reset m_objService on failure so a later call tries again.
         If m_objService IsNot Nothing Then
             Return
         End If
@@ -426,8 +426,10 @@ Public Class NewSpSyncManager
             m_objAuthData.UserId = Integer.Parse(GetSettingValue(My.Resources.ZALNETIASyncSettings.psWSUserId))
 
         Catch ex As UriFormatException
+            m_objService = Nothing
             Throw New ZalnetiaException("Connection URI is not valid", ex)
         Catch ex As Exception
+            m_objService = Nothing
             Throw New ZalnetiaException(String.Format("Failed to send authentication data to the ALM/QAComplete web service.{0}{1}", Environment.NewLine, ex.Message), ex)
         End Try
         Try
@@ -1044,7 +1046,9 @@ Public Class NewSpSyncManager
                 End If
             End Try
             'update field to entityObject
-            objType.GetProperty(strFieldName, bndFlags).SetValue(EntityObject, objParseData, Nothing)
+            If objType.GetProperty(strFieldName, bndFlags) IsNot Nothing Then
+                objType.GetProperty(strFieldName, bndFlags).SetValue(EntityObject, objParseData, Nothing)
+            End If
 
         Next
     End Sub
