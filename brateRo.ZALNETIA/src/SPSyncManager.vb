@@ -119,8 +119,7 @@ Public Class SPSyncManager
     Public Function AddItem(ByVal item As ISyncObject) As String Implements ISyncManager.AddItem
         'Select Case on sp type and add obj
         Select Case m_strEntityName
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 Try
                     Return m_objService.Bugs_Add(m_objAuthData, Me.ConvertToBug(item, String.Empty), String.Empty, String.Empty).ToString
                 Catch ex As WebException
@@ -128,8 +127,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to add an ALM/QAComplete item.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 Try
                     Return m_objService.TestCases_Add(m_objAuthData, Me.ConvertToTestCase(item, String.Empty), String.Empty, String.Empty, String.Empty).ToString
                 Catch ex As WebException
@@ -137,8 +135,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to add an ALM/QAComplete test case.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 Try
                     Return m_objService.FunctionalSpecs_Add(m_objAuthData, Me.ConvertToRequirement(item, String.Empty), String.Empty, String.Empty).ToString
                 Catch ex As WebException
@@ -248,6 +245,7 @@ Public Class SPSyncManager
         If value Is Nothing Then Return Nothing
         sb = New Text.StringBuilder
         For C As Integer = 0 To value.Count - 1
+            If C > 0 AndAlso Char.IsSurrogatePair(value, C - 1) Then Continue For
             iUnicode = Char.ConvertToUtf32(value, C)
             If iUnicode >= 128 Then 'keep printable ascii as is
                 sb.Append(My.Resources.AmpersandAndSharp & iUnicode.ToString & My.Resources.SemiColumn) 'replace character with html entity
@@ -290,7 +288,7 @@ Public Class SPSyncManager
                         ' already followed by the tag is not turned into two tags. Only the
                         ' remaining LF characters then become HtmlTagBr.
                         strOut = strOut.Replace(ControlChars.Lf + My.Resources.HtmlTagBr, My.Resources.HtmlTagBr)
-                        strOut = strOut.Replace(ControlChars.Lf + ControlChars.Cr, My.Resources.HtmlTagBr)
+                        strOut = strOut.Replace(ControlChars.Cr + ControlChars.Lf, My.Resources.HtmlTagBr)
                         strOut = strOut.Replace(ControlChars.Lf, My.Resources.HtmlTagBr)
                     End If
                 Case "DateTime"
@@ -506,9 +504,9 @@ Public Class SPSyncManager
                 End If
             End Try
 
-            ' Runs for every key, including after a failure, with the fallback value set in the
-            ' Catch.
-            objType.GetProperty(strFieldName, enumFlags).SetValue(EntityObject, objValue, Nothing)
+            ' Runs for every key that has a matching property, including after a failure, with the
+            ' fallback value set in the Catch.
+            If objType.GetProperty(strFieldName, enumFlags) IsNot Nothing Then objType.GetProperty(strFieldName, enumFlags).SetValue(EntityObject, objValue, Nothing)
         Next
     End Sub
 
@@ -517,8 +515,7 @@ Public Class SPSyncManager
         'Select Case on sp type and add obj
 
         Select Case m_strEntityName
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 Try
                     m_objService.Bugs_Delete(m_objAuthData, itemId)
                 Catch ex As WebException
@@ -533,8 +530,7 @@ Public Class SPSyncManager
                         Throw New Exception(String.Format("Failed to delete an ALM/QAComplete item.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                     End If
                 End Try
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 Try
                     m_objService.TestCases_Delete(m_objAuthData, itemId)
                 Catch ex As WebException
@@ -542,8 +538,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to delete an ALM/QAComplete test case.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 Try
                     m_objService.FunctionalSpecs_Delete(m_objAuthData, itemId)
                 Catch ex As WebException
@@ -561,8 +556,7 @@ Public Class SPSyncManager
     Public Sub UpdateItem(ByVal syncObject As ISyncObject, ByVal idItem As String, Optional ByVal isUpdateOriginalId As Boolean = False) Implements ISyncManager.UpdateItem
         'Select Case on sp type and add obj
         Select Case m_strEntityName
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 Try
                     m_objService.Bugs_Update(m_objAuthData, Me.ConvertToBug(syncObject, idItem, isUpdateOriginalId), String.Empty)
                 Catch ex As WebException
@@ -570,8 +564,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to update an ALM/QAComplete item.{0}{1}", ex.Message, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 Try
                     m_objService.TestCases_Update(m_objAuthData, Me.ConvertToTestCase(syncObject, idItem, isUpdateOriginalId), String.Empty, String.Empty)
                 Catch ex As WebException
@@ -579,8 +572,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to update an ALM/QAComplete test case.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 Try
                     m_objService.FunctionalSpecs_Update(m_objAuthData, Me.ConvertToRequirement(syncObject, idItem, isUpdateOriginalId), String.Empty)
                 Catch ex As WebException
@@ -708,8 +700,7 @@ Public Class SPSyncManager
         End If
 
         Select Case m_strEntityName
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 Try
                     OrderBy = My.Resources.SPBugId
                     Dim objBug As psWS.Bug
@@ -734,8 +725,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to find and load items by criteria.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 Try
                     OrderBy = My.Resources.SPTestCaseId
                     Dim objTestCase As psWS.TestCase
@@ -757,8 +747,7 @@ Public Class SPSyncManager
                 Catch ex As SoapException
                     Throw New Exception(String.Format("Failed to find and load test cases by criteria.{0}{1}", Environment.NewLine, ex.Detail.ChildNodes(0).Attributes(0).InnerText))
                 End Try
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 Try
                     OrderBy = "FunctSpecId"
                     Dim objRequirement As psWS.FunctionalSpec
@@ -791,8 +780,7 @@ Public Class SPSyncManager
         'Select Case on sp type and add obj
 
         Select Case m_strEntityName
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 Try
                     Return ConvertFromBug(m_objService.Bugs_Load(m_objAuthData, itemId))
                 Catch ex As WebException
@@ -802,8 +790,7 @@ Public Class SPSyncManager
                 Catch ex As Exception
                     Throw New Exception(String.Format("Failed to obtain information on an ALM/QAComplete item.{0}{1}", Environment.NewLine, ex.Message))
                 End Try
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 Try
                     Return ConvertFromTestCase(m_objService.TestCases_Load(m_objAuthData, itemId))
                 Catch ex As WebException
@@ -813,8 +800,7 @@ Public Class SPSyncManager
                 Catch ex As Exception
                     Throw New Exception(String.Format("Failed to obtain information on an ALM/QAComplete test case.{0}{1}", Environment.NewLine, ex.Message))
                 End Try
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 Try
                     Return ConvertFromRequirement(m_objService.FunctionalSpecs_Load(m_objAuthData, itemId))
                 Catch ex As WebException
@@ -870,14 +856,11 @@ Public Class SPSyncManager
 
         FieldSPType = m_strEntityName
         Select Case FieldSPType
-            Case "Defects"
-            Case "Bugs"
+            Case "Defects", "Bugs"
                 arrFields = GetType(psWS.Bug).GetProperties()
-            Case "TestCases"
-            Case "Test Cases"
+            Case "TestCases", "Test Cases"
                 arrFields = GetType(psWS.TestCase).GetProperties()
-            Case "Requirements"
-            Case "FunctionalSpecs"
+            Case "Requirements", "FunctionalSpecs"
                 arrFields = GetType(psWS.FunctionalSpec).GetProperties()
             Case Else
                 Throw New Exception("Failed to set the ALM\QAComplete item type. Use one of the following values: Defects, Bugs, TestCases, Test Cases, Requirements, FunctionalSpecs.")
@@ -995,7 +978,7 @@ Public Class SPSyncManager
         Dim noteId = receiver.GetFieldValue("NotesId")
         Dim noteBody = source.GetFieldValue("body")
 
-        If Not String.IsNullOrEmpty(noteId) OrElse Not String.IsNullOrEmpty(noteBody) Then
+        If Not String.IsNullOrEmpty(noteId) AndAlso Not String.IsNullOrEmpty(noteBody) Then
             Dim targetNote = m_objService.Notes_Get(m_objAuthData, m_strEntityName, noteId)
 
             If targetNote IsNot Nothing Then
@@ -1003,7 +986,7 @@ Public Class SPSyncManager
                 targetNote.UpdateUserId = m_objAuthData.UserId
                 Dim updNote = m_objService.Notes_Update(m_objAuthData, targetNote)
 
-                Return ConvertFromSpEntity(updNote.NotesId, updNote, updNote.[GetType]())
+                Return ConvertFromNote(updNote)
             End If
         Else
             Throw New Exception("Unable to update the note. Please check that the note id and the note body are specified.")
