@@ -741,11 +741,11 @@ Public Class NewSpSyncManager
                     Else
                         Result = WebUtility.HtmlDecode(spFieldValue.ToString())
                         ' Order matters. A line feed already followed by the HtmlTagBr text is
-                        ' collapsed first so it does not produce two tags. Then the LF+CR pair
-                        ' is replaced, then any remaining LF. A CRLF is not the LF+CR pair:
-                        ' "a", CR, LF, "b" keeps its CR and gets one tag.
+                        ' collapsed first so it does not produce two tags. Then the CRLF pair
+                        ' is replaced, then any remaining LF, so "a", CR, LF, "b" gets one tag
+                        ' and no stray CR.
                         Result = Result.Replace(vbLf + My.Resources.HtmlTagBr, My.Resources.HtmlTagBr)
-                        Result = Result.Replace(vbLf + vbCr, My.Resources.HtmlTagBr)
+                        Result = Result.Replace(vbCr + vbLf, My.Resources.HtmlTagBr)
                         Result = Result.Replace(vbLf, My.Resources.HtmlTagBr)
                         '' here we can add any other translations
                     End If
