@@ -43,8 +43,8 @@ namespace brateRo.Common.Sharp.Extensions
         }
 
         /// <summary>
-        /// Rewrites each start and end in place to a two-digit hour and minute form, e.g. "9:5 PM"
-        /// becomes "09:05 PM".
+        /// Rewrites each start and end in place to a two-digit hour and minute form, whatever the
+        /// case of AM or PM, e.g. "9:5 pm" becomes "09:05 PM".
         /// </summary>
         public static void CorrectSettingTimeFormat(this IEnumerable<IPeriod> times)
         {
@@ -57,12 +57,12 @@ namespace brateRo.Common.Sharp.Extensions
 
         private static string ChangeTimeFormat(string time)
         {
-            Regex regex = new Regex(@"^((0?\d)|(1[0-2])):((0?\d)|([1-5]\d))\s([AP]M)$");
+            Regex regex = new Regex(@"^((0?\d)|(1[0-2])):((0?\d)|([1-5]\d))\s([AP]M)$", RegexOptions.IgnoreCase);
 
             Match match = regex.Match(time);
             if (match.Success)
             {
-                return string.Format(CultureInfo.InvariantCulture, "{0:00}:{1:00} {2}", int.Parse(match.Groups[1].Value), int.Parse(match.Groups[4].Value), match.Groups[7].Value);
+                return string.Format(CultureInfo.InvariantCulture, "{0:00}:{1:00} {2}", int.Parse(match.Groups[1].Value), int.Parse(match.Groups[4].Value), match.Groups[7].Value.ToUpperInvariant());
             }
 
             // Strings that do not match the pattern are returned unchanged rather than rejected.
