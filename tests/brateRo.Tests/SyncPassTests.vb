@@ -114,6 +114,24 @@ Public Class SyncPassTests
     End Sub
 
     <Fact>
+    Public Sub AnUpdateWhoseReceiverItemIsGoneIsLoggedAsAFailure()
+        Using harness As New SyncHarness(m_standIns, "ToInternal")
+            Dim zalnetia = harness.Zalnetia()
+            Dim jira = harness.Jira()
+            Dim issueId As String = Issue(jira, "Slow login", "2")
+            harness.RunPass()
+
+            zalnetia.DeleteItem(Assert.Single(harness.Keys(ChildKeyType.NotAChild)).InternalPKValue)
+            Dim changed = jira.GetEmptySyncObject(issueId)
+            changed.SetFieldValue("summary", "Slow login on Mondays")
+            jira.UpdateItem(changed, issueId)
+            harness.RunPass()
+
+            Assert.Contains(harness.Logs(), Function(l) l.SyncAction = "Update" AndAlso l.Status = "Failure" AndAlso l.ExternalPKValue = issueId)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NotesBecomeCommentsAndBackAndAttachmentsCross()
         Using harness As New SyncHarness(m_standIns, "Both")
             Dim zalnetia = harness.Zalnetia()
