@@ -87,14 +87,14 @@ namespace brateRo.Common.Sharp
 
                 case ProxyMode.CustomProxy:
                     {
-                        var proxyAddress1 = getProxyAddress();
+                        var customProxyAddress = getProxyAddress();
                         // A blank address gives a direct connection instead of an invalid proxy.
-                        if (string.IsNullOrWhiteSpace(proxyAddress1))
+                        if (string.IsNullOrWhiteSpace(customProxyAddress))
                         {
                             return new WebProxy();
                         }
 
-                        var proxy = new WebProxy(proxyAddress1, getProxyBypassLocal());
+                        var proxy = new WebProxy(customProxyAddress, getProxyBypassLocal());
 
                         if (getProxyUseAuth())
                         {
