@@ -259,7 +259,7 @@ Namespace Managers
         Public Sub InsertSettingItem(ByVal applicationId As Integer, ByVal settingName As String, ByVal settingValue As String, ByVal settingAccess As SettingsAccessLevel) Implements ISettingsAccess.InsertSettingItem
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Settings, m_objWaitForSettingsRelease, _
                                                  Sub()
-                                                     ' VDRCSOT-322 Get the same time, so that errors can more 
+                                                     ' Get the same time, so that errors can more 
                                                      ' easily trace than if they all had the setting of InsertSymAppSettingItemOnSubmit.
                                                      Dim CurrentTime As Date = Date.Now
 
@@ -280,7 +280,7 @@ Namespace Managers
         Public Sub InsertSyncMappingItem(ByVal syncMappingItem As Data.SyncMappings) Implements ISettingsAccess.InsertSyncMappingItem
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Settings, m_objWaitForSettingsRelease, _
                                                  Sub()
-                                                     ' VDRCSOT-322 Get the same time, so that errors can more 
+                                                     ' Get the same time, so that errors can more 
                                                      ' easily trace than if they all had the setting of InsertSymAppSettingItemOnSubmit.
                                                      Dim CurrentTime As Date = Date.Now
                                                      syncMappingItem.DateCreated = CurrentTime
@@ -299,7 +299,7 @@ Namespace Managers
         Public Sub InsertSyncLookupMappingItem(ByVal syncLookupMappingItem As Data.SyncLookupMappings) Implements ISettingsAccess.InsertSyncLookupMappingItem
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Settings, m_objWaitForSettingsRelease, _
                                                  Sub()
-                                                     ' VDRCSOT-322 Get the same time, so that errors can more 
+                                                     ' Get the same time, so that errors can more 
                                                      ' easily trace than if they all had the setting of InsertSymAppSettingItemOnSubmit.
                                                      Dim CurrentTime As Date = Date.Now
                                                      syncLookupMappingItem.DateCreated = CurrentTime
@@ -373,7 +373,7 @@ Namespace Managers
         Public Function AddSyncApplicationItem(ByVal syncApplicationItem As Data.SyncApplications) As Data.SyncApplications Implements ISettingsAccess.AddSyncApplicationItem
             Utils.Utils.UtilsInstance.ActionWithEventWaitHandle(WaitReleaseType.Settings, m_objWaitForSettingsRelease, _
                                                  Sub()
-                                                     ' VDRCSOT-322 Get the same time, so that errors can more 
+                                                     ' Get the same time, so that errors can more 
                                                      ' easily trace than if they all had the setting of InsertSymAppSettingItemOnSubmit.
                                                      Dim CurrentTime As Date = Date.Now
                                                      syncApplicationItem.DateCreated = CurrentTime
