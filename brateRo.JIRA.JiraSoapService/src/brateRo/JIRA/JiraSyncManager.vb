@@ -1322,10 +1322,9 @@ Public Class JiraSyncManager
 
         ' Tags and &nbsp; are removed without inserting spaces, then runs of whitespace collapse
         ' to one space. "<p>a</p>\n\n<p>b</p>" becomes "a b". Other entities stay as they are.
-        Dim step1 As String = Regex.Replace(htmlText, "<[^>]+>|&nbsp;", "").Trim()
-        Dim step2 As String = Regex.Replace(step1, "\s{2,}", " ")
+        Dim withoutTags As String = Regex.Replace(htmlText, "<[^>]+>|&nbsp;", "").Trim()
 
-        Return step2
+        Return Regex.Replace(withoutTags, "\s{2,}", " ")
     End Function
 
     ''' <summary>
