@@ -81,7 +81,7 @@ Namespace Managers
                     objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Where objSyncLog.SyncApplicationId = applicationId Select objSyncLog Order By objSyncLog.SyncLogId).ToList
                 End Sub)
 
-            Return objSyncLogs.ToList
+            Return objSyncLogs
         End Function
 
         Public Function GetSyncLogs() As IEnumerable(Of SyncLogsForRead) Implements ILogAccess.GetSyncLogs
@@ -93,7 +93,7 @@ Namespace Managers
                     objSyncLogs = (From objSyncLog As SyncLogsForRead In m_objLogAccess.SyncLogsForReads Select objSyncLog Order By objSyncLog.SyncLogId).ToList
                 End Sub)
 
-            Return objSyncLogs.ToList
+            Return objSyncLogs
         End Function
 
         Public Sub RereadDatabase() Implements ILogAccess.RereadDatabase

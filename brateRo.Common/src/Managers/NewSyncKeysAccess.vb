@@ -272,6 +272,9 @@ Namespace Managers
                                                                            objSyncKeys.ParentKeyId = parentKeyId) _
                                                                   And
                                                                   objSyncKeys.ChildType = keyType)
+                                                      ' The matched rows become a list before anything
+                                                      ' is deleted, so the caller gets the deleted rows
+                                                      ' rather than a query that would run later.
                                                       objSyncKey = objSyncKey.ToList
 
                                                       ' Changes are submitted only when something matched.
@@ -284,10 +287,6 @@ Namespace Managers
 
                                                           m_settingsDBProvider.GetSettingsDB.SubmitChanges()
                                                       End If
-                                                      ' The result becomes a list inside the wait handle,
-                                                      ' so the caller gets data rather than a query that
-                                                      ' would run later.
-                                                      objSyncKey = objSyncKey.ToList
                                                   End Sub)
             Return objSyncKey
         End Function

@@ -119,7 +119,7 @@ Namespace Managers
 
             ' The read against the context happens at the ToList inside the helper call above.
             ' The caller gets a list sorted by SyncApplicationId.
-            Return syncApps.ToList
+            Return syncApps
 
         End Function
 
