@@ -1046,9 +1046,7 @@ Public Class NewSpSyncManager
                 End If
             End Try
             'update field to entityObject
-            If objType.GetProperty(strFieldName, bndFlags) IsNot Nothing Then
-                objType.GetProperty(strFieldName, bndFlags).SetValue(EntityObject, objParseData, Nothing)
-            End If
+            objType.GetProperty(strFieldName, bndFlags)?.SetValue(EntityObject, objParseData, Nothing)
 
         Next
     End Sub

@@ -506,7 +506,7 @@ Public Class SPSyncManager
 
             ' Runs for every key that has a matching property, including after a failure, with the
             ' fallback value set in the Catch.
-            If objType.GetProperty(strFieldName, enumFlags) IsNot Nothing Then objType.GetProperty(strFieldName, enumFlags).SetValue(EntityObject, objValue, Nothing)
+            objType.GetProperty(strFieldName, enumFlags)?.SetValue(EntityObject, objValue, Nothing)
         Next
     End Sub
 
