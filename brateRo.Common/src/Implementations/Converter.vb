@@ -57,7 +57,7 @@ Namespace Implementations
                             ' An unmapped lookup value becomes Nothing. The target field is then
                             ' cleared rather than given the raw source text. For example, an
                             ' unmapped "High" is written as Nothing.
-                            strFieldValue = m_objMappingManager.GetInternalFieldValue(externalField, strFieldValue, preferableValue)
+                            strFieldValue = m_objMappingManager.GetInternalFieldValue(externalField, internalFieldName, strFieldValue, preferableValue)
                         End If
 
                         'set internal object value
@@ -100,7 +100,7 @@ Namespace Implementations
                                 preferableValue = preferableObject.GetFieldValue(externalFieldName)
                             End If
 
-                            strFieldValue = m_objMappingManager.GetExternalFieldValue(internalField, strFieldValue, preferableValue)
+                            strFieldValue = m_objMappingManager.GetExternalFieldValue(internalField, externalFieldName, strFieldValue, preferableValue)
                         End If
 
                         'set external object value

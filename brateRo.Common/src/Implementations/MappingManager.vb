@@ -42,16 +42,16 @@ Namespace Implementations
             Return lstExternalFieldNames
         End Function
 
-        Public Function GetExternalFieldValue(ByVal InternalFieldName As String, ByVal InternalFieldValue As String, ByVal preferableValue As String) As String Implements IMappingManager.GetExternalFieldValue
+        Public Function GetExternalFieldValue(ByVal InternalFieldName As String, ByVal ExternalFieldName As String, ByVal InternalFieldValue As String, ByVal preferableValue As String) As String Implements IMappingManager.GetExternalFieldValue
             ' An empty or Nothing value maps to Nothing without any lookup.
             If (Len(InternalFieldValue) = 0) Then Return Nothing
 
             Dim lstValues As New List(Of String)
 
             For i As Integer = 0 To m_lstMapItems.Count - 1
-                ' The loop does not stop at a match, so when several items share the internal
-                ' name, the last one's lookup list is used.
-                If m_lstMapItems.Item(i).InternalFieldName.ToLower = InternalFieldName.ToLower Then
+                ' Both names are matched, so an internal field mapped to several external fields
+                ' uses the lookup list of the mapping to this external field.
+                If m_lstMapItems.Item(i).InternalFieldName.ToLower = InternalFieldName.ToLower And m_lstMapItems.Item(i).ExternalFieldName.ToLower = ExternalFieldName.ToLower Then
                     lstValues = m_lstMapItems.Item(i).GetFieldValueLookupMapping(InternalFieldValue)
                 End If
             Next
@@ -82,14 +82,14 @@ Namespace Implementations
             Return lstInteralFieldsNames
         End Function
 
-        Public Function GetInternalFieldValue(ByVal ExternalFieldName As String, ByVal ExternalFieldValue As String, ByVal preferableValue As String) As String Implements IMappingManager.GetInternalFieldValue
+        Public Function GetInternalFieldValue(ByVal ExternalFieldName As String, ByVal InternalFieldName As String, ByVal ExternalFieldValue As String, ByVal preferableValue As String) As String Implements IMappingManager.GetInternalFieldValue
             If (Len(ExternalFieldValue) = 0) Then Return Nothing
 
             Dim lstValues As New List(Of String)
 
             For i As Integer = 0 To m_lstMapItems.Count - 1
-                ' As above, the last matching item's lookup list is used.
-                If m_lstMapItems.Item(i).ExternalFieldName.ToLower = ExternalFieldName.ToLower Then
+                ' As above, the lookup list of the mapping between these two fields is used.
+                If m_lstMapItems.Item(i).ExternalFieldName.ToLower = ExternalFieldName.ToLower And m_lstMapItems.Item(i).InternalFieldName.ToLower = InternalFieldName.ToLower Then
                     lstValues = m_lstMapItems.Item(i).GetFieldValueLookupMapping(ExternalFieldValue)
                 End If
             Next

@@ -7,11 +7,11 @@ Public Interface IMappingManager
     ''' </summary>
     Function GetInternalFieldsNames(ByVal ExternalFieldName As String) As List(Of String)
 
-    Function GetInternalFieldValue(ByVal ExternalFieldName As String, ByVal ExternalFieldValue As String, ByVal preferableValue As String) As String
+    Function GetInternalFieldValue(ByVal ExternalFieldName As String, ByVal InternalFieldName As String, ByVal ExternalFieldValue As String, ByVal preferableValue As String) As String
 
     Function GetExternalFieldsNames(ByVal InternalFieldName As String) As List(Of String)
 
-    Function GetExternalFieldValue(ByVal InternalFieldName As String, ByVal InternalFieldValue As String, ByVal preferableValue As String) As String
+    Function GetExternalFieldValue(ByVal InternalFieldName As String, ByVal ExternalFieldName As String, ByVal InternalFieldValue As String, ByVal preferableValue As String) As String
 
     ''' <summary>
     ''' The type is looked up by the field names from both sides of a mapping.
