@@ -561,7 +561,7 @@ Public Class FieldNamesCompare
     Private Function GetNumPosition(ByVal str As String, ByRef num As Integer) As Integer
         Dim pos As Integer = 1
         Dim i As Integer
-        Do While Integer.TryParse(Right(str, pos), i)
+        Do While pos <= Len(str) AndAlso Integer.TryParse(Right(str, pos), i)
             pos = pos + 1
             num = i
         Loop

@@ -43,4 +43,17 @@ Public Class ConditionTests
         Assert.Equal("([DateUpdated] >= '2024/01/02 03:04:05.006') OR (([DateUpdated] IS NULL) AND ([OriginalId] = 0))", Read(gteOrNull).ToString())
     End Sub
 
+    ''' <summary>
+    ''' FieldNamesCompare, which orders the fields offered for mapping: names of digits only are
+    ''' ordered by number too, and the sort ends.
+    ''' </summary>
+    <Fact>
+    Public Sub DigitOnlyNamesSortByNumber()
+        Dim names = {"10", "Col10", "9", "Col2"}
+        Dim sorting = Task.Run(Function() New SortedSet(Of String)(names, New FieldNamesCompare()).ToList())
+
+        Assert.True(sorting.Wait(TimeSpan.FromSeconds(10)), "The sort did not end.")
+        Assert.Equal({"9", "10", "Col2", "Col10"}, sorting.Result)
+    End Sub
+
 End Class
