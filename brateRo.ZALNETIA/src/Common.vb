@@ -367,10 +367,10 @@ Public Class ConditionItem
                 ' current culture.
                 str = "'" & m_value(0).ToString.Replace("'", "''") & "'"
             Case enumConditionType.tSQLstring
-                ' Raw SQL text is written out only when it is exactly "getdate()". Every other
-                ' tSQLstring value throws when the filter text is built, not when the item is
-                ' created.
-                If CStr(m_value(0)) = "getdate()" Then
+                ' Raw SQL text is written out only when it is exactly "getdate()" or Param's "?".
+                ' Every other tSQLstring value throws when the filter text is built, not when the
+                ' item is created.
+                If CStr(m_value(0)) = "getdate()" OrElse CStr(m_value(0)) = "?" Then
                     str = m_value(0).ToString
                 Else
                     Throw New ConditionException("You can use only getdate() SQL function")

@@ -43,6 +43,11 @@ Public Class ConditionTests
         Assert.Equal("([DateUpdated] >= '2024/01/02 03:04:05.006') OR (([DateUpdated] IS NULL) AND ([OriginalId] = 0))", Read(gteOrNull).ToString())
     End Sub
 
+    <Fact>
+    Public Sub ParamIsWrittenAsAPlaceholder()
+        Assert.Equal("[DateUpdated] > ?", Condition.GT(Condition.Field("DateUpdated"), Condition.Param()).ToString())
+    End Sub
+
     ''' <summary>
     ''' FieldNamesCompare, which orders the fields offered for mapping: names of digits only are
     ''' ordered by number too, and the sort ends.
