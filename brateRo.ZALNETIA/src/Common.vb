@@ -363,9 +363,8 @@ Public Class ConditionItem
                 ' Single quotes are doubled, so O'Brien becomes 'O''Brien'.
                 str = "'" & CStr(m_value(0)).Replace("'", "''") & "'"
             Case enumConditionType.tDate
-                ' The date text comes from DateTime.ToString, so its format follows the
-                ' current culture.
-                str = "'" & m_value(0).ToString.Replace("'", "''") & "'"
+                ' The date text is written in the invariant culture, whatever the current one.
+                str = "'" & Convert.ToString(m_value(0), Globalization.CultureInfo.InvariantCulture).Replace("'", "''") & "'"
             Case enumConditionType.tSQLstring
                 ' Raw SQL text is written out only when it is exactly "getdate()" or Param's "?".
                 ' Every other tSQLstring value throws when the filter text is built, not when the
@@ -379,9 +378,9 @@ Public Class ConditionItem
                 If TypeOf (m_value(0)) Is String Then
                     str = "'" & CStr(m_value(0)).Replace("'", "''") & "'"
                 Else
-                    ' Non-string constants use their own ToString. A nested ConditionItem
-                    ' prints through its own ToString.
-                    str = m_value(0).ToString
+                    ' Non-string constants are written in the invariant culture, so 1.5 keeps its
+                    ' point. A nested ConditionItem prints through its own ToString.
+                    str = Convert.ToString(m_value(0), Globalization.CultureInfo.InvariantCulture)
                 End If
         End Select
         Return str

@@ -43,6 +43,21 @@ Public Class ConditionTests
         Assert.Equal("([DateUpdated] >= '2024/01/02 03:04:05.006') OR (([DateUpdated] IS NULL) AND ([OriginalId] = 0))", Read(gteOrNull).ToString())
     End Sub
 
+    ''' <summary>
+    ''' A German culture writes 1.5 as 1,5 and dates day first; the filter text must not follow it.
+    ''' </summary>
+    <Fact>
+    Public Sub NumbersAndDatesReadTheSameInAnyCulture()
+        Dim xml = New ConditionBuilder().In("Estimate", New Object() {1.5, 2.5}).GreaterThan("DateUpdated", New DateTime(2024, 1, 2, 3, 4, 5)).AsAnd().ToXml()
+        Dim current = Globalization.CultureInfo.CurrentCulture
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal("([Estimate] IN (1.5 , 2.5)) AND ([DateUpdated] > '01/02/2024 03:04:05')", Read(xml).ToString())
+        Finally
+            Globalization.CultureInfo.CurrentCulture = current
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ParamIsWrittenAsAPlaceholder()
         Assert.Equal("[DateUpdated] > ?", Condition.GT(Condition.Field("DateUpdated"), Condition.Param()).ToString())
