@@ -1243,10 +1243,10 @@ Public Class NewSpSyncManager
         '' as seems that in a case with the empty "lastModified" LoadByCriteria in a loop can return the same items (sometimes it happened).
         '' We load items with not empty "lastModified" field
         If Not externalSyncingActivated Then
-            selectCommand = String.Format(My.Resources.XMLConditionGT, My.Resources.SPDateUpdated, dateToLoad.ToString(My.Resources.ConditionDateTimeFormat))
+            selectCommand = String.Format(My.Resources.XMLConditionGT, My.Resources.SPDateUpdated, dateToLoad.ToString(My.Resources.ConditionDateTimeFormat, New CultureInfo(My.Resources.enUS)))
         Else
             '' In a case with Syncing external we will load items with the condition "greater or equal lastModified" or empty "lastModified" field
-            selectCommand = String.Format(My.Resources.XMLConditionGtOrEquOrNull, My.Resources.SPDateUpdated, dateToLoad.ToString(My.Resources.ConditionDateTimeFormat), My.Resources.OriginalId, 0)
+            selectCommand = String.Format(My.Resources.XMLConditionGtOrEquOrNull, My.Resources.SPDateUpdated, dateToLoad.ToString(My.Resources.ConditionDateTimeFormat, New CultureInfo(My.Resources.enUS)), My.Resources.OriginalId, 0)
         End If
 
         Select Case m_strEntityName

@@ -694,9 +694,9 @@ Public Class SPSyncManager
         End If
 
         If consiterPreferenceForExternalMask = False Then
-            Condition = String.Format(My.Resources.XMLConditionGT, My.Resources.SPDateUpdated, dateFrom.DateTime.ToString(My.Resources.ConditionDateTimeFormat))
+            Condition = String.Format(My.Resources.XMLConditionGT, My.Resources.SPDateUpdated, dateFrom.DateTime.ToString(My.Resources.ConditionDateTimeFormat, New CultureInfo(My.Resources.enUS)))
         Else
-            Condition = String.Format(My.Resources.XMLConditionGtOrEquOrNull, My.Resources.SPDateUpdated, dateFrom.DateTime.ToString(My.Resources.ConditionDateTimeFormat), My.Resources.OriginalId, 0)
+            Condition = String.Format(My.Resources.XMLConditionGtOrEquOrNull, My.Resources.SPDateUpdated, dateFrom.DateTime.ToString(My.Resources.ConditionDateTimeFormat, New CultureInfo(My.Resources.enUS)), My.Resources.OriginalId, 0)
         End If
 
         Select Case m_strEntityName

@@ -89,12 +89,14 @@ Public Class ZalnetiaClientTests
 
     ''' <summary>
     ''' Without an external mask the strict XMLConditionGT template is sent, with one the
-    ''' XMLConditionGtOrEquOrNull template.
+    ''' XMLConditionGtOrEquOrNull template. A Thai culture, whose calendar counts 543 years more,
+    ''' must send the same date.
     ''' </summary>
     <Theory>
-    <InlineData("")>
-    <InlineData("https://[jira server host]/browse/{CustomX}")>
-    Public Sub ItemsFromDateAreThoseChangedAfterIt(externalMask As String)
+    <InlineData("", "en-US")>
+    <InlineData("https://[jira server host]/browse/{CustomX}", "en-US")>
+    <InlineData("", "th-TH")>
+    Public Sub ItemsFromDateAreThoseChangedAfterIt(externalMask As String, culture As String)
         m_settingsAccess.UpdateSettingItem(m_appId, ZALNETIASyncSettings.SyncingExternalMask, externalMask, SettingsAccessLevel.QAComplete)
         Using ThreadScopedLifestyle.BeginScope(m_container)
             Dim manager = NewManager()
@@ -103,8 +105,13 @@ Public Class ZalnetiaClientTests
             Dim since = DateTimeOffset.Now
             Threading.Thread.Sleep(50)
             Dim newer = manager.AddItem(Bug(manager, "102", "Newer"))
-
-            Assert.Equal({newer}, manager.GetItemsFromDate(since).Select(Function(i) i.SyncObjectId))
+            Dim current = Globalization.CultureInfo.CurrentCulture
+            Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo(culture)
+            Try
+                Assert.Equal({newer}, manager.GetItemsFromDate(since).Select(Function(i) i.SyncObjectId))
+            Finally
+                Globalization.CultureInfo.CurrentCulture = current
+            End Try
         End Using
     End Sub
 
