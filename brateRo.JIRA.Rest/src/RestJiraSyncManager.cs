@@ -1383,7 +1383,7 @@ namespace brateRo.JIRA.Rest
                         }
                         else
                             resultValue =
-                                dtOffset.ToString("yyyy'-'MM'-'dd'T'HH':'mm':'ss'.'fff")
+                                dtOffset.ToString("yyyy'-'MM'-'dd'T'HH':'mm':'ss'.'fff", CultureInfo.InvariantCulture)
                                 +
                                 ((dtOffset.Offset < TimeSpan.Zero) ? "-" : "+") +
                                 dtOffset.Offset.ToString("hhmm");

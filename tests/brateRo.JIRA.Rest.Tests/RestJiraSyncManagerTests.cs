@@ -62,7 +62,7 @@ namespace brateRo.JIRA.Rest.Tests
             foreach (var setting in jiraSettings)
                 settings.InsertSettingItem(appId, setting.Key, setting.Value, SettingsAccessLevel.JIRA);
             // Internal field, JIRA field, type.
-            foreach (var mapping in new[] { "Title summary String", "Description description RichText", "Priority priority Priority", "Status status Status", "Severity customfield_10100 Lookup", "Tags labels StringArray" })
+            foreach (var mapping in new[] { "Title summary String", "Description description RichText", "Priority priority Priority", "Status status Status", "Severity customfield_10100 Lookup", "Tags labels StringArray", "FixedOn customfield_10102 DateTime" })
             {
                 var parts = mapping.Split(' ');
                 settings.InsertSyncMappingItem(new SyncMappings { SyncApplicationId = appId, SyncDirection = SyncDirections.ToBoth, InternalFieldKey = parts[0], InternalFieldName = parts[0], ExternalFieldKey = parts[1], ExternalFieldName = parts[1], FieldType = parts[2] });
@@ -160,6 +160,30 @@ namespace brateRo.JIRA.Rest.Tests
                 Assert.Equal("1", item.GetFieldValue("status"));
                 Assert.StartsWith("SYNC-", item.GetFieldValue("issuekey"));
                 Assert.InRange(item.DateUpdated, DateTimeOffset.UtcNow.AddMinutes(-1), DateTimeOffset.UtcNow.AddMinutes(1));
+            }
+        }
+
+        /// <summary>
+        /// A Thai culture, whose calendar counts 543 years more, must send a date field's year as it is.
+        /// </summary>
+        [Fact]
+        public void ADateFieldKeepsItsYearInAThaiCulture()
+        {
+            using (ThreadScopedLifestyle.BeginScope(_profile.Container))
+            {
+                var jira = _profile.Connect(_profile.AppId);
+                var current = System.Globalization.CultureInfo.CurrentCulture;
+                System.Globalization.CultureInfo.CurrentCulture = new System.Globalization.CultureInfo("th-TH");
+                try
+                {
+                    var item = jira.GetItem(jira.AddItem(Issue(jira, "Fixed in time", "customfield_10102", "2024/01/02 03:04:05.000")));
+
+                    Assert.Equal("2024/01/02 03:04:05.000", item.GetFieldValue("customfield_10102"));
+                }
+                finally
+                {
+                    System.Globalization.CultureInfo.CurrentCulture = current;
+                }
             }
         }
 
