@@ -149,7 +149,7 @@ Public Class Utils
         Dim security As EventWaitHandleSecurity
         Dim evtHandle As EventWaitHandle = Nothing
 
-        security = GetSecurityWithAdminAccessRule()
+        security = GetSecurityWithEveryoneAccessRule()
 
         ' Starts non-signaled and auto-reset: the creator goes ahead, and each later Set lets
         ' exactly one waiter through.
@@ -163,16 +163,17 @@ Public Class Utils
         Return evtHandle
     End Function
 
-    Private Shared Function GetSecurityWithAdminAccessRule() As System.Security.AccessControl.EventWaitHandleSecurity
-        Dim allowAdministratorsRule As EventWaitHandleAccessRule
+    Private Shared Function GetSecurityWithEveryoneAccessRule() As System.Security.AccessControl.EventWaitHandleSecurity
+        Dim allowEveryoneRule As EventWaitHandleAccessRule
         Dim securitySettings As EventWaitHandleSecurity = New EventWaitHandleSecurity()
 
-        ' Grants full control to the built-in Administrators group only; the security is applied
-        ' only when the event is newly created.
-        allowAdministratorsRule = New EventWaitHandleAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Nothing),
+        ' Grants full control to everyone, since opening an event that already exists through this
+        ' constructor needs full control, also in a process that is not elevated; the security is
+        ' applied only when the event is newly created.
+        allowEveryoneRule = New EventWaitHandleAccessRule(New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing),
                                                           EventWaitHandleRights.FullControl,
                                                           AccessControlType.Allow)
-        securitySettings.AddAccessRule(allowAdministratorsRule)
+        securitySettings.AddAccessRule(allowEveryoneRule)
 
         Return securitySettings
     End Function
